@@ -1,0 +1,59 @@
+Partial Class PressureForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkTrimMasses2 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblTP As System.Windows.Forms.Label
+    Friend WithEvents txtTarget As System.Windows.Forms.TextBox
+    Friend WithEvents txtStep As System.Windows.Forms.TextBox
+    Friend WithEvents btnStepUp As System.Windows.Forms.Button
+    Friend WithEvents btnStepDown As System.Windows.Forms.Button
+    Friend WithEvents WeightStackPnl As System.Windows.Forms.TabPage
+    Friend WithEvents lblWSC As System.Windows.Forms.Label
+    Friend WithEvents txtCode As System.Windows.Forms.TextBox
+    Friend WithEvents txtTrimMass As System.Windows.Forms.TextBox
+    Friend WithEvents lblTrimBox As System.Windows.Forms.Label
+    Friend WithEvents IntrPnl As System.Windows.Forms.TabPage
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents lbltol As System.Windows.Forms.Label
+    Friend WithEvents txtRepeatability As System.Windows.Forms.TextBox
+    Friend WithEvents txtResolution As System.Windows.Forms.TextBox
+    Friend WithEvents chkTrimMasses1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txtTargetGauge As System.Windows.Forms.TextBox
+    Friend WithEvents tbPanel As System.Windows.Forms.Panel
+    Friend WithEvents ResetTB As System.Windows.Forms.Button
+    Friend WithEvents ShowTable As System.Windows.Forms.Button
+    Friend WithEvents AddPoint As System.Windows.Forms.Button
+    Friend WithEvents lblStep As System.Windows.Forms.Label
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents lblInverted As System.Windows.Forms.Label
+    Friend WithEvents radPercent As System.Windows.Forms.RadioButton
+    Friend WithEvents lblStepGauge As System.Windows.Forms.Label
+    Friend WithEvents txtStepGauge As System.Windows.Forms.TextBox
+    Friend WithEvents btnStepDownGauge As System.Windows.Forms.Button
+    Friend WithEvents btnStepUpGauge As System.Windows.Forms.Button
+    Friend WithEvents MultiPanel As System.Windows.Forms.Panel
+    Friend WithEvents Generate As System.Windows.Forms.Button
+    Friend WithEvents startLbl As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents FallingRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents RiseFallRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents RisingRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents incrP As System.Windows.Forms.TextBox
+    Friend WithEvents maxP As System.Windows.Forms.TextBox
+    Friend WithEvents minP As System.Windows.Forms.TextBox
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents pointsList As System.Windows.Forms.DataGridView
+    Friend WithEvents targetPoint As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents snglmultiBtn As System.Windows.Forms.Button
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents targPnl1 As System.Windows.Forms.Panel
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents InsertPointToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+End Class
