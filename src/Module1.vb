@@ -838,6 +838,9 @@ Module Module1
         End Try
     End Function
 
+    ' The program's own version, which the update messages are compared with at start.
+    Public ReadOnly applicationName As String = VersionNumber()
+
     Function VersionNumber() As String
         Dim myAssembly As System.Version = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version()
         Dim verString As String = myAssembly.Major.ToString + "." + myAssembly.Minor.ToString + "." + myAssembly.Build.ToString + "." + myAssembly.Revision.ToString

@@ -19,6 +19,17 @@ Partial Public Class PressureForm
         If Not checkIfXMLexists(calvetoFilePath) Then
             createCALVETOFile(aplfileDir, "\APLdata.aplx")
         End If
+
+        'The registration form counts the trial days and records the user's choice in the data file
+        Dim regCompleted = Function() XDocument.Load(calvetoFilePath).Descendants("regcompleted").Value
+        If regCompleted() <> "true" Then
+            prodRegistration.ShowDialog()
+            If regCompleted() <> "true" And regCompleted() <> "trial" Then
+                Me.Dispose()
+                Exit Sub
+            End If
+        End If
+
         myData = XDocument.Load(calvetoFilePath)
 
         If myData.Descendants("pressurebalance").Count = 0 Then

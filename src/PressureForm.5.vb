@@ -16,7 +16,7 @@ Partial Public Class PressureForm
         TP.Pressure = 0
         TP.Uncertainty = 0
         If TP.WeightSet IsNot Nothing Then
-            For i = 0 To UBound(TP.WeightSet.Weights())
+            For i = 0 To UBound(TP.WeightSet.Weights)
                 TP.WeightSet.Weights(i).Loaded = False
             Next
             UpdateStackGraphic()

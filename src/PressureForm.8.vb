@@ -87,7 +87,7 @@ Partial Public Class PressureForm
                         End If
                     Next val
 
-                    HashCode.InnerText = Module1.MakeDesHash(rangeNode("A0").InnerText & rangeNode("dist").InnerText, "KEY_HERE")
+                    HashCode.InnerText = Module1.MakeDesHash(rangeNode("A0").InnerText & rangeNode("dist").InnerText, "CHANGEME")
                     lineEntry = reader.ReadLine
                 Loop
                 lineEntry = reader.ReadLine
@@ -345,7 +345,7 @@ Partial Public Class PressureForm
             If msgResult = MsgBoxResult.Yes Then
                 Dim dwtest As XDocument = XDocument.Load(calvetoFilePath)
                 Dim dwtList = From dwt2 In dwtest.Descendants(pb)
-                              Where dwt2.Elements(certNoName).Value = getSelectedDWT.CertNum
+                              Where dwt2.Elements(certNoName).Value = getSelectedDWT.CertNo
                               Select dwt2
 
                 For Each dwt3 As XElement In dwtList

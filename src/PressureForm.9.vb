@@ -51,6 +51,12 @@ Partial Public Class PressureForm
         frmContact.ShowDialog()
     End Sub
 
+    Private Sub HelpPageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeadToolStripMenuItem.Click, TemperatureToolStripMenuItem.Click, CalculationDescriptionToolStripMenuItem.Click
+        ' Each item's Tag names its help page in the resources.
+        HelpForm.ShowHelp(CStr(DirectCast(sender, ToolStripMenuItem).Tag))
+        HelpForm.ShowDialog(Me)
+    End Sub
+
     Private Sub hideObs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hideObs.CheckedChanged
         updatePistonList()
     End Sub

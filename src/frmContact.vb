@@ -1,0 +1,6 @@
+''' <summary>
+''' The vendor's contact details, closed with OK.
+''' </summary>
+Public Class frmContact
+
+End Class
