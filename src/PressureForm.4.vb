@@ -117,7 +117,7 @@ hideObselete = item.Element(XName.Get("hideObs", "")).Value
 
             Try
                 cboModelRange.SelectedIndex = CInt(lastData(0).pist)
-                cboWeightSet.SelectedItem = CInt(lastData(0).ws)
+                cboWeightSet.SelectedIndex = CInt(lastData(0).ws)
 
                 If lastData(0).ambTemp <> "" Then TP.Temperature = CSng(lastData(0).ambTemp)
                 If lastData(0).ambTempU <> "" Then TP.TempUnc = CSng(lastData(0).ambTempU)

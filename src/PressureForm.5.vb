@@ -529,6 +529,7 @@ Partial Public Class PressureForm
 
             ' Always written empty.
             Dim xmlAutoSaveElement As System.Xml.XmlElement = xmlDoc.CreateElement("autoSave")
+            Dim xmlRapidLoadElement As System.Xml.XmlElement = xmlDoc.CreateElement("rapidLoad")
 
             'create the save text
             With xmlLastText
@@ -541,6 +542,7 @@ Partial Public Class PressureForm
                 .AppendChild(xmlPistonElement)
                 .AppendChild(xmlWeightsetElement)
                 .AppendChild(xmlAutoSaveElement)
+                .AppendChild(xmlRapidLoadElement)
                 .AppendChild(xmlHideObsElement)
             End With
 

@@ -47,4 +47,296 @@ Public Class JobTests
                End Sub)
     End Sub
 
+
+    <Fact>
+    Public Sub WeightStackCodeAndAClickOnAWeight()
+        Dim f = Ui.Demo()
+        Ui.Run(Sub()
+                   f.TargetContrlPnl.SelectedTab = f.WeightStackPnl
+                   f.txtCode.Text = "1-3"
+                   f.ReCalcForm(f.txtCode, EventArgs.Empty)
+                   Assert.InRange(CDbl(f.lblPressure.Text), 129.9, 130.1)
+                   Dim five = f.WeightsPanel.Controls.OfType(Of PressureForm.WeightBox)().First(Function(b) b.Text = "5")
+                   f.WeightClick(five, EventArgs.Empty)
+                   Assert.Equal("1-3,5", f.txtCode.Text)
+                   Assert.Equal(Color.DarkRed, five.BackColor)
+                   Assert.InRange(CDbl(f.lblPressure.Text), 139.9, 140.1)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GaugePointCountsTheResolutionAndRepeatability()
+        Dim f = Ui.Demo()
+        Ui.Run(Sub()
+                   f.TargetContrlPnl.SelectedTab = f.IntrPnl
+                   f.txtTargetGauge.Text = "50"
+                   f.txtResolution.Text = "0.5"
+                   f.txtRepeatability.Text = "0.2"
+                   f.ReCalcForm(f.txtTargetGauge, EventArgs.Empty)
+                   ' The larger of the two, as a rectangular distribution, at k=2.
+                   Assert.Equal(2 * 0.5 / 1.73, f.TP.InstrUnc, 6)
+                   Assert.True(f.TP.Uncertainty > f.TP.InstrUnc)
+                   Assert.Equal("95% confidence (k=2) incl. DUT", f.Label46.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MultipointGeneratesAndAddsTheBatch()
+        Dim f = Ui.Demo()
+        Dim points = Function() f.pointsList.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
+        Ui.Run(Sub()
+                   f.snglmultiBtn.PerformClick()
+                   Assert.True(f.MultiPanel.Visible)
+                   Assert.Equal(2, f.TargetContrlPnl.TabPages.Count)
+                   f.minP.Text = "50" : f.maxP.Text = "250" : f.incrP.Text = "100"
+                   f.Generate.PerformClick()
+                   Assert.Equal({"50", "150", "250"}, points())
+                   f.Reset.PerformClick() : f.FallingRadio.Checked = True : f.Generate.PerformClick()
+                   Assert.Equal({"250", "150", "50"}, points())
+                   f.Reset.PerformClick() : f.RiseFallRadio.Checked = True : f.Generate.PerformClick()
+                   Assert.Equal({"50", "150", "250", "150", "50"}, points())
+                   f.Reset.PerformClick()
+                   f.txtTolerance.Text = "0.05"
+                   For Each p In {"100", "250", "100.37"}
+                       f.pointsList.Rows.Add(p)
+                   Next
+               End Sub)
+        Ui.Answer("Yes")
+        Ui.Run(Sub() f.Button10.PerformClick())
+        Assert.StartsWith("MsgBox: Some test points were unable to be calculated", Assert.Single(Ui.TakeDialogs()))
+        Ui.Run(Sub()
+                   Assert.Equal(1, f.testPoints.Rows.Count)
+                   Assert.Equal("100", f.testPoints.Rows(0)("Target Pressure"))
+                   Assert.Equal(Color.Red, f.pointsList.Rows(1).Cells(0).Style.ForeColor)
+                   Assert.Equal(Color.Green, f.pointsList.Rows(2).Cells(0).Style.ForeColor)
+                   f.snglmultiBtn.PerformClick()
+                   Assert.Equal("WeightStackPnl", f.TargetContrlPnl.TabPages(1).Name)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TestBuilderRowsAndColumnOptions()
+        Dim f = Ui.Demo()
+        Ui.Run(Sub()
+                   For Each t In {"20", "100", "150"}
+                       f.txtTarget.Text = t
+                       f.AddPoint.PerformClick()
+                   Next
+                   Dim tb = Ui.Forms.TestBuilder
+                   Dim shown = Function() tb.testGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Target Pressure").Value)).ToArray()
+                   Assert.Equal({"20", "100", "150"}, shown())
+                   tb.testGrid.ClearSelection()
+                   tb.testGrid.Rows(2).Selected = True
+                   tb.MoveUpToolStripMenuItem.PerformClick()
+                   Assert.Equal({"20", "150", "100"}, shown())
+                   ' Mono's grid drops a bound row from its view only, so only the count is compared.
+                   tb.DeleteSelectedPointToolStripMenuItem.PerformClick()
+                   Assert.Equal(2, tb.testGrid.Rows.Count)
+                   Ui.Forms.TBoptions.Show(tb)
+                   Dim options = DirectCast(Ui.Forms.TBoptions.TBoptionsGrid.DataSource, DataTable)
+                   options.Rows.Cast(Of DataRow)().First(Function(r) CStr(r(0)) = "Certificate")(1) = False
+                   Ui.Forms.TBoptions.OK_Button.PerformClick()
+                   Assert.False(tb.testGrid.Columns("Certificate").Visible)
+                   Assert.Equal("False", XDocument.Load(Ui.DataFile).Descendants("column").First(Function(c) c.Element("colName").Value = "Certificate").Element("colShow").Value)
+                   f.ResetTB.PerformClick()
+                   Assert.Empty(shown())
+                   Assert.Equal(0, f.testPoints.Rows.Count)
+                   Assert.Equal("Empty", f.TBmemoryLbl.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingAUnitAndACustomUnit()
+        Dim f = Ui.Demo()
+        Ui.Run(Sub()
+                   f.cboUnits.SelectedItem = "psi"
+                   Assert.Equal("1 psi = 6.894757293 kPa", f.lblConversion.Text)
+                   Assert.Equal("psi", f.lblUnits.Text)
+                   Assert.Equal(6.894757293, f.TP.UnitFactor)
+                   Dim u = Ui.Forms.frmUserUnit
+                   u.Show()
+                   u.txtUnitname.Text = "hand"
+                   u.txtConversion.Text = "2.5"
+                   u.btnAdd.PerformClick()
+                   Assert.Equal(2.5, f.Units("hand (custom)"))
+                   Assert.Equal("hand (custom)", f.cboUnits.SelectedItem)
+                   Assert.Equal("2.5", XDocument.Load(Ui.DataFile).Root.Element("units").Element("unitconversion").Element("Factor").Value)
+                   ' Mono raises SelectedIndexChanged when the selected item is removed, which the
+                   ' program's handler does not expect: another unit is chosen first.
+                   f.cboUnits.SelectedItem = "kPa"
+                   u.UnitsGrid.Rows(0).Selected = True
+                   u.DeleteUnit.PerformClick()
+                   Assert.False(f.Units.ContainsKey("hand (custom)"))
+                   Assert.DoesNotContain("hand (custom)", f.cboUnits.Items.Cast(Of String)())
+                   Assert.Empty(XDocument.Load(Ui.DataFile).Root.Element("units").Elements())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SettingGravityAndTheLatitudeFormula()
+        Dim f = Ui.Demo()
+        Ui.Run(Sub()
+                   Dim g = Ui.Forms.frmGravity
+                   g.Show()
+                   Application.DoEvents()
+                   Dim calc = Ui.Forms.frmGravityCalc
+                   calc.Show()
+                   calc.txtLatitude.Text = "45"
+                   calc.txtElevation.Text = "100"
+                   calc.Button1.PerformClick()
+                   Assert.Equal("9.805882", calc.txtGrav.Text)
+                   Assert.Equal("0.00049", calc.txtGravUnc.Text)
+                   calc.btnOK.PerformClick()
+                   Assert.Equal("9.805882", g.txtGrav.Text)
+                   g.btnOK.PerformClick()
+                   Assert.Equal(9.805882, f.TP.Gravity)
+                   Assert.StartsWith("9.805882 ± 0.00049", f.btnGravity.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TesterInformationAndANewDriftAllowance()
+        Dim f = Ui.Demo()
+        Ui.Run(Sub()
+                   Dim info = Ui.Forms.TesterInfo
+                   info.Show()
+                   Application.DoEvents()
+                   Assert.Equal("H1001", info.TesterSN.Text)
+                   Assert.Equal("DEMO-H-001", info.Cert.Text)
+                   Assert.Equal("9.80650 +/- 0.00040 mm²", info.Azero.Text)
+                   Assert.Equal("Click for details", info.Uncert.Text)
+                   info.driftUpDown.Value = 0.005D
+                   Ui.Click(info.tick)
+                   Assert.Equal(0.005, f.getSelectedPiston().DriftAllowance)
+                   Assert.Equal("0.005", XDocument.Load(Ui.DataFile).Descendants("range").First().Element("drift").Value)
+                   Assert.StartsWith("0.0050%", info.drifttxt.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RemovingATester()
+        Dim f = Ui.Demo()
+        Ui.Run(Sub()
+                   Dim manage = Ui.Forms.testerManage
+                   manage.Show()
+                   Assert.Equal(2, manage.existingGrid.Rows.Count)
+                   manage.existingGrid.ClearSelection()
+                   manage.existingGrid.Rows(1).Selected = True
+                   manage.deleteBtn.PerformClick()
+                   Assert.Equal(1, manage.existingGrid.Rows.Count)
+                   Assert.Equal({"DEMO-H-001"}, XDocument.Load(Ui.DataFile).Descendants("certNo").Select(Function(c) c.Value))
+                   Assert.Equal(1, f.cboModelRange.Items.Count)
+               End Sub)
+    End Sub
+
+    ''' <summary>The demo hydraulic tester as a tester file, with another certificate and date.</summary>
+    Private Shared Function TesterFile(ByVal certNo As String, ByVal certDate As String) As String
+        Dim tester = XDocument.Load(Ui.DataFile).Descendants("pressurebalance").First()
+        tester.Element("certNo").Value = certNo
+        tester.Element("certDate").Value = certDate
+        Dim file = Path.Combine(Ui.DataDir, certNo & ".aplx")
+        Call New XDocument(New XElement("aplxdata", tester)).Save(file)
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub ImportingTesterFilesMarksTheOlderObsolete()
+        Dim f = Ui.Demo()
+        Ui.Run(Sub()
+                   ' A newer certificate of a loaded tester is added and the loaded one marked obsolete;
+                   ' an older one is added marked obsolete itself.
+                   Assert.True(f.ImportCALVETOFile(TesterFile("NEW-1", "2027-01-10"), False))
+                   Assert.True(f.ImportCALVETOFile(TesterFile("OLD-1", "2020-01-10"), False))
+                   Dim certs = XDocument.Load(Ui.DataFile).Descendants("certNo").Select(Function(c) c.Value).OrderBy(Function(c) c)
+                   Assert.Equal({"DEMO-H-001 OBSOLETE", "DEMO-P-002", "NEW-1", "OLD-1 OBSOLETE"}, certs)
+                   f.hideObs.Checked = True
+                   Assert.Equal(2, f.cboModelRange.Items.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportingTheOlderTextFormat()
+        Dim f = Ui.Demo()
+        Dim file = Path.Combine(Ui.DataDir, "old.calveto")
+        IO.File.WriteAllLines(file, {"Piston 1", "Acme Gauges", "DW-60", "T-77", "9.80665", "-", "DW-60 Oil", "PS-77", "4.9033", "-",
+                                     "500", "-", "0.000000004", "-", "-", "1", "CAL-77", "#03/16/2026#", "0.02", "0.1", "Piston base", "0.0000091", "Mineral Oil", "870",
+                                     "No More Pistons", "Weight Set 1", "-", "Oil Set", "0", "1", "bar", "10", "60", "1", "-",
+                                     "1", "20", "1000", "0.005", "2", "10", "500", "0.003", "No More Weight Sets"})
+        Ui.Run(Sub()
+                   Assert.True(f.ImportCALVETOFile(file, False))
+                   f.updatePistonList()
+                   Assert.Equal(3, f.cboModelRange.Items.Count)
+                   Assert.Contains(f.cboModelRange.Items.Cast(Of Piston)(), Function(p) p.ModelRange = "DW-60 Oil" AndAlso p.Area = 4.9033)
+               End Sub)
+        Assert.Empty(Ui.TakeDialogs())
+    End Sub
+
+    <Fact>
+    Public Sub SettingsAreSavedOnExitAndReadBack()
+        Dim f = Ui.Demo()
+        Ui.Run(Sub()
+                   f.cboModelRange.SelectedIndex = 1
+                   f.txtTemperature.Text = "22.5"
+                   f.ReCalcForm(f.txtTemperature, EventArgs.Empty)
+               End Sub)
+        ' The exit asks whether to keep the changed conditions; then the program starts again.
+        Ui.Answer("Yes")
+        f = Ui.Start(False, "Register Later")
+        Assert.Equal({"prodRegistration: Product Registration"}, Ui.TakeDialogs())
+        Ui.Run(Sub()
+                   Assert.Equal(1, f.cboModelRange.SelectedIndex)
+                   Assert.Equal("22.5", f.txtTemperature.Text)
+                   Assert.Equal(22.5!, f.TP.Temperature)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationChecksTheFieldsAndIsSavedOffline()
+        Ui.Start(True, "Register Later", "OK")
+        Ui.TakeDialogs()
+        Dim reg = Ui.Run(Function()
+                             Ui.Forms.prodRegistration = Nothing
+                             Dim r = Ui.Forms.prodRegistration
+                             r.Show()
+                             Assert.Equal("30 days of trial remaining", r.daysLeft.Text)
+                             r.regBtn.PerformClick()
+                             Assert.Equal(Color.PeachPuff, r.fName.BackColor)
+                             Assert.True(r.completeMsg.Visible)
+                             r.fName.Text = "Ada" : r.lName.Text = "Lovelace" : r.orgName.Text = "Lab" : r.country.Text = "UK"
+                             r.phoneNo.Text = "555-1234" : r.emailAdd.Text = "ada@lab.example"
+                             r.regBtn.PerformClick()
+                             Assert.Equal(Color.PeachPuff, r.phoneNo.BackColor)
+                             Assert.Equal(Color.White, r.fName.BackColor)
+                             r.phoneNo.Text = "+44 (20) 7946 0000"
+                             Return r
+                         End Function)
+        ' No mail server is here: the form's failure message, then the registration is kept.
+        Ui.Answer("OK")
+        Ui.Run(Sub() reg.regBtn.PerformClick())
+        Assert.StartsWith("MsgBox: Registration has failed", Assert.Single(Ui.TakeDialogs()))
+        Dim saved = XDocument.Load(Ui.DataFile).Root.Element("prodReg")
+        Assert.Equal("true", saved.Element("regcompleted").Value)
+        Assert.Equal("False", saved.Element("sentOK").Value)
+        ' A registered program starts without the form.
+        Ui.Start(False, "OK")
+        Assert.Equal({"firstUseFrm: Welcome"}, Ui.TakeDialogs())
+    End Sub
+
+    <Fact>
+    Public Sub AnExpiredTrialEndsTheProgram()
+        Ui.Start(True, "Register Later", "OK")
+        Ui.TakeDialogs()
+        Dim data = XDocument.Load(Ui.DataFile)
+        data.Root.Element("installdate").Value = Today.AddDays(-40).ToShortDateString
+        data.Save(Ui.DataFile)
+        Dim f = Ui.Start(False, "Cancel")
+        Assert.Equal({"prodRegistration: Product Registration"}, Ui.TakeDialogs())
+        Ui.Run(Sub()
+                   Assert.True(f.IsDisposed)
+                   Assert.Equal("The trial period has expired", Ui.Forms.prodRegistration.daysLeft.Text)
+                   Assert.False(Ui.Forms.prodRegistration.regLtr.Enabled)
+               End Sub)
+        Assert.Equal("false", XDocument.Load(Ui.DataFile).Descendants("regcompleted").Single().Value)
+    End Sub
+
 End Class

@@ -17,7 +17,7 @@ Public NotInheritable Class Ui
             Sub()
                 ' An error in one of the program's event handlers is recorded, as a dialog the test
                 ' did not expect, and the thread goes on.
-                AddHandler Application.ThreadException, Sub(s, e) Dialogs.Add("Exception: " & e.Exception.Message)
+                AddHandler Application.ThreadException, Sub(s, e) Dialogs.Add("Exception: " & e.Exception.ToString())
                 host = New Form()
                 Dim handle = host.Handle
                 Dim timer As New Timer With {.Interval = 50}
@@ -146,5 +146,17 @@ Public NotInheritable Class Ui
         Assert.Equal({"prodRegistration: Product Registration", "firstUseFrm: Welcome"}, TakeDialogs())
         Return f
     End Function
+
+    ''' <summary>A click on a control that has no PerformClick, such as a picture.</summary>
+    Public Shared Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The default instances of the program's forms, as its own code reaches them.</summary>
+    Friend Shared ReadOnly Property Forms As Global.MivoLin.My.MyProject.MyForms
+        Get
+            Return Global.MivoLin.My.MyProject.Forms
+        End Get
+    End Property
 
 End Class
