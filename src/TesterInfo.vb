@@ -48,7 +48,7 @@ Public Class TesterInfo
             wstable.Rows.Add(newRow)
         Next
         If showmarking Then
-            wstable.Columns("Marking").Dispose()
+            wstable.Columns.Remove("Marking")
         End If
 
         ' Format grid

@@ -339,4 +339,22 @@ Public Class JobTests
         Assert.Equal("false", XDocument.Load(Ui.DataFile).Descendants("regcompleted").Single().Value)
     End Sub
 
+    <Fact>
+    Public Sub HelpMenuOpensEachHelpPage()
+        Dim f = Ui.Demo()
+        For Each item In {f.CalculationDescriptionToolStripMenuItem, f.HeadToolStripMenuItem, f.TemperatureToolStripMenuItem}
+            Ui.Answer("Close")
+            Ui.Run(Sub() item.PerformClick())
+            Assert.Equal({"HelpForm: Information:"}, Ui.TakeDialogs())
+            ' Mono's browser has no engine to show it, so the page the item asks for is read here.
+            Assert.Contains("<h3>" & item.Text.ToLower(), Global.MivoLin.My.Resources.ResourceManager.GetString(CStr(item.Tag)).ToLower())
+        Next
+        Ui.Answer("OK")
+        Ui.Run(Sub() f.AboutMivoLinToolStripMenuItem.PerformClick())
+        Ui.Answer("OK")
+        Ui.Run(Sub() f.ContactInformationToolStripMenuItem.PerformClick())
+        Assert.Equal({"AboutBox1: About", "frmContact: Contact Information"}, Ui.TakeDialogs())
+        Assert.Equal("Version " & VersionNumber(), Ui.Run(Function() Ui.Forms.AboutBox1.LabelVersion.Text))
+    End Sub
+
 End Class

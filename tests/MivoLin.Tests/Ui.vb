@@ -5,7 +5,9 @@
 Public NotInheritable Class Ui
     Public Shared ReadOnly DataDir As String = Path.Combine(Path.GetTempPath(), "mivolin-tests-" & Guid.NewGuid().ToString("N"))
     Private Shared host As Form
+    Private Shared answerer As Timer
     Private Shared ReadOnly answers As New Queue(Of String)
+    Private Shared ReadOnly answered As New HashSet(Of Form)
     ''' <summary>Name and title of every modal dialog seen, in order.</summary>
     Public Shared ReadOnly Dialogs As New List(Of String)
 
@@ -20,9 +22,9 @@ Public NotInheritable Class Ui
                 AddHandler Application.ThreadException, Sub(s, e) Dialogs.Add("Exception: " & e.Exception.ToString())
                 host = New Form()
                 Dim handle = host.Handle
-                Dim timer As New Timer With {.Interval = 50}
-                AddHandler timer.Tick, AddressOf AnswerDialogs
-                timer.Start()
+                answerer = New Timer With {.Interval = 50}
+                AddHandler answerer.Tick, AddressOf AnswerDialogs
+                answerer.Start()
                 ready.Set()
                 Application.Run()
             End Sub)
@@ -36,7 +38,7 @@ Public NotInheritable Class Ui
         If host Is Nothing Then StartThread()
         Dim result As T
         Dim err As Exception = Nothing
-        host.Invoke(New MethodInvoker(
+        Dim pending = host.BeginInvoke(New MethodInvoker(
             Sub()
                 Try
                     result = f()
@@ -44,6 +46,8 @@ Public NotInheritable Class Ui
                     err = ex
                 End Try
             End Sub))
+        ' A dialog that nothing answers would hold the thread: fail instead of waiting for ever.
+        If Not pending.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException(String.Join("; ", Dialogs))
         If err IsNot Nothing Then Throw New InvalidOperationException(err.ToString(), err)
         Return result
     End Function
@@ -79,9 +83,9 @@ Public NotInheritable Class Ui
     End Function
 
     Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        answered.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Modal AndAlso f.Visible AndAlso f.Tag IsNot "answered" Then
-                f.Tag = "answered"
+            If f.Modal AndAlso f.Visible AndAlso answered.Add(f) Then
                 Dim caption As String = Nothing
                 SyncLock answers
                     If answers.Count > 0 Then caption = answers.Dequeue()
