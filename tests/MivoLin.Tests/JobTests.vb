@@ -44,6 +44,15 @@ Public Class JobTests
                    Assert.InRange(CDbl(f.lblPressure.Text), 99.5, 100.5)
                    Assert.Equal("0.019 bar", f.lblUnc.Text)
                    Assert.Equal("", f.lblWarning1.Text & f.lblWarning2.Text)
+                   Dim marker = f.WeightsPanel.Controls.OfType(Of Microsoft.VisualBasic.PowerPacks.ShapeContainer)().Single()
+                   Assert.False(marker.Visible)
+                   ' A trim mass shows its marker on top of the stack.
+                   f.chkTrimMasses2.Checked = True
+                   f.txtTolerance.Text = "0.001"
+                   f.txtTarget.Text = "100.37"
+                   f.ReCalcForm(f.txtTarget, EventArgs.Empty)
+                   Assert.Equal("38.5", f.lblTrimResult.Text)
+                   Assert.True(marker.Visible)
                End Sub)
     End Sub
 
