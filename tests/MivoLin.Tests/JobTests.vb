@@ -19,6 +19,13 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub CancelWithNoTesterEndsTheProgram()
+        Dim f = Ui.Start(True, "Register Later", "Cancel")
+        Assert.Equal({"prodRegistration: Product Registration", "firstUseFrm: Welcome"}, Ui.TakeDialogs())
+        Assert.True(Ui.Run(Function() f.IsDisposed))
+    End Sub
+
+    <Fact>
     Public Sub LoadDemoListsBothTestersPistons()
         Dim f = Ui.Demo()
         Ui.Run(Sub()

@@ -84,8 +84,14 @@ Public NotInheritable Class Ui
 
     Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         answered.RemoveWhere(Function(f) Not f.Visible)
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+        ' A form whose handle a child made early may be missing from OpenForms under Mono, so the
+        ' program's own default forms are looked at too.
+        Dim forms = Global.MivoLin.My.MyProject.Forms
+        Dim defaults = forms.GetType().GetFields().Select(Function(fi) TryCast(fi.GetValue(forms), Form)).Where(Function(x) x IsNot Nothing AndAlso Not x.IsDisposed)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Union(defaults).ToList()
             If f.Modal AndAlso f.Visible AndAlso answered.Add(f) Then
+                ' Shown again before a tick saw it hidden, it must be answered again.
+                AddHandler f.VisibleChanged, AddressOf Hidden
                 Dim caption As String = Nothing
                 SyncLock answers
                     If answers.Count > 0 Then caption = answers.Dequeue()
@@ -104,6 +110,14 @@ Public NotInheritable Class Ui
                 End If
             End If
         Next
+    End Sub
+
+    Private Shared Sub Hidden(ByVal sender As Object, ByVal e As EventArgs)
+        Dim f = DirectCast(sender, Form)
+        If Not f.Visible Then
+            answered.Remove(f)
+            RemoveHandler f.VisibleChanged, AddressOf Hidden
+        End If
     End Sub
 
     Private Shared Function Buttons(ByVal c As Control) As IEnumerable(Of Button)
