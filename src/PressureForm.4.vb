@@ -24,7 +24,8 @@ Partial Public Class PressureForm
         Dim regCompleted = Function() XDocument.Load(calvetoFilePath).Descendants("regcompleted").Value
         If regCompleted() <> "true" Then
             prodRegistration.ShowDialog()
-            If regCompleted() <> "true" And regCompleted() <> "trial" Then
+            Dim choice As String = regCompleted()
+            If choice <> "true" And choice <> "trial" Then
                 Me.Dispose()
                 Exit Sub
             End If

@@ -83,7 +83,6 @@ Public NotInheritable Class Ui
     End Function
 
     Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
-        answered.RemoveWhere(Function(f) Not f.Visible)
         ' A form whose handle a child made early may be missing from OpenForms under Mono, so the
         ' program's own default forms are looked at too.
         Dim forms = Global.MivoLin.My.MyProject.Forms
