@@ -429,12 +429,12 @@ Partial Public Class PressureForm
         Me.cboModelRange.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboModelRange.Location = New System.Drawing.Point(9, 25)
         Me.cboModelRange.Name = "cboModelRange"
-        Me.cboModelRange.Size = New System.Drawing.Size(242, 21)
+        Me.cboModelRange.Size = New System.Drawing.Size(303, 21)
         Me.cboModelRange.TabIndex = 0
         '
         'btnAddDeletePiston
         '
-        Me.btnAddDeletePiston.Location = New System.Drawing.Point(255, 24)
+        Me.btnAddDeletePiston.Location = New System.Drawing.Point(255, 1)
         Me.btnAddDeletePiston.Name = "btnAddDeletePiston"
         Me.btnAddDeletePiston.Size = New System.Drawing.Size(30, 23)
         Me.btnAddDeletePiston.TabIndex = 1
@@ -443,7 +443,7 @@ Partial Public Class PressureForm
         '
         'Button5
         '
-        Me.Button5.Location = New System.Drawing.Point(288, 24)
+        Me.Button5.Location = New System.Drawing.Point(288, 1)
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(24, 23)
         Me.Button5.TabIndex = 2
@@ -929,7 +929,7 @@ Partial Public Class PressureForm
         '
         'radPercent
         '
-        Me.radPercent.AutoSize = True
+        Me.radPercent.Size = New System.Drawing.Size(45, 20)
         Me.radPercent.Checked = True
         Me.radPercent.Location = New System.Drawing.Point(100, 26)
         Me.radPercent.Name = "radPercent"
@@ -1208,14 +1208,14 @@ Partial Public Class PressureForm
         Me.lblPressure.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold)
         Me.lblPressure.Location = New System.Drawing.Point(3, 20)
         Me.lblPressure.Name = "lblPressure"
-        Me.lblPressure.Size = New System.Drawing.Size(170, 30)
+        Me.lblPressure.Size = New System.Drawing.Size(140, 30)
         Me.lblPressure.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'lblUnits
         '
         Me.lblUnits.AutoSize = True
         Me.lblUnits.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!)
-        Me.lblUnits.Location = New System.Drawing.Point(176, 26)
+        Me.lblUnits.Location = New System.Drawing.Point(146, 26)
         Me.lblUnits.Name = "lblUnits"
         '
         'lblInverted

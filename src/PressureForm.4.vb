@@ -279,7 +279,7 @@ hideObselete = item.Element(XName.Get("hideObs", "")).Value
     End Function
 
     Private Sub cboUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboUnits.SelectedIndexChanged
-
+        If cboUnits.SelectedItem Is Nothing Then Exit Sub
         Dim selectedUnit As String = cboUnits.SelectedItem.ToString
         Select Case selectedUnit
             Case "More...."

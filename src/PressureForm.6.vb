@@ -96,12 +96,13 @@ Partial Public Class PressureForm
             ' this will bomb out if elem has not sub-elements
             systemUnits = XElement.Load(calvetoFilePath)
             Dim userUnitConversions = From el In systemUnits.Elements(ystemUnitsName).Elements(unitName)
-                                        Select (New With {.unit = CStr(el.Element(unit_Aliases).Value),
+                                        Select (New With {.unit = CStr(el.Element(unit_Aliases).Value) & " (custom)",
                                                           .factor = CStr(el.Element(factor).Value)})
 
             For Each userUnit In userUnitConversions
-                ' Dictionary.Add throws on a duplicate key, so a user unit with the same name as a
-                ' system unit, or a factor that CDbl cannot parse, ends in the Catch below.
+                ' User units are keyed "name (custom)" as frmUserUnit adds them. Dictionary.Add
+                ' throws on a duplicate key, so a repeated user unit, or a factor that CDbl cannot
+                ' parse, ends in the Catch below.
                 unitConversions.Add(userUnit.unit, CDbl(userUnit.factor))
             Next
 
@@ -583,7 +584,6 @@ Partial Public Class PressureForm
 
     Private Sub btnGravity_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGravity.Click
         frmGravity.Dispose()
-        frmGravity.Size = frmGravity.startSize
         frmGravity.StartPosition = FormStartPosition.Manual
         frmGravity.Location = btnGravity.PointToScreen(New Point(-10, -10))
         frmGravity.ShowDialog(Me)

@@ -505,7 +505,7 @@ Partial Public Class PressureForm
                 If calvetoUnits.Count = 0 Then 'if units section does not exist
                     Dim unitsElement1 As New XElement("units")
                     calvetoDoc.Root.Add(unitsElement1)
-                    calvetoUnits = From el In calvetoDoc.Descendants(unitElementName) Select el
+                    calvetoUnits = From el In calvetoDoc.Root.Elements(unitElementName) Select el
                 End If
 
                 Dim present As Boolean = False

@@ -184,6 +184,7 @@ Partial Public Class PressureForm
                     If Not setDataObject Is Nothing Then
                         My.Computer.Clipboard.SetDataObject(setDataObject)
                     End If
+                    e.SuppressKeyPress = True
                 End If
             End If
         Catch ex As Exception

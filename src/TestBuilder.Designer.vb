@@ -90,7 +90,7 @@ Partial Class TestBuilder
         DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.testGrid.RowsDefaultCellStyle = DataGridViewCellStyle3
         Me.testGrid.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.testGrid.RowTemplate.Height = 12
+        Me.testGrid.RowTemplate.Height = 20
         Me.testGrid.RowTemplate.ReadOnly = True
         Me.testGrid.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.testGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect

@@ -2,20 +2,25 @@ Public Class TestBuilder
     Public Sub DeleteRow() Handles DeleteSelectedPointToolStripMenuItem.Click 'Delete row from TestBuilder
         If testGrid.SelectedCells.Count > 0 Then
             Dim row As DataGridViewRow
+            ' The point is removed from the bound table, which removes its grid row; Mono's
+            ' Rows.Remove would only drop the row from the grid.
             For Each row In testGrid.SelectedRows
-                testGrid.Rows.Remove(row)
+                PressureForm.testPoints.Rows.Remove(CType(row.DataBoundItem, DataRowView).Row)
             Next
         End If
     End Sub
+
+    ' Mono's grid raises no RowsAdded for the rows of its bound table, so the binding and the
+    ' table's own events update the counter and the overlay too.
+    Private WithEvents points As DataTable = PressureForm.testPoints
 
     Dim extraCols() As String = {"Conversion Factor", "Gravity Uncert (m/s²)", "Temperature Uncert (ºC)", "Head Uncert (mm)", "Certificate"}
     Dim customCols As New Collection
 
     Public Sub Reset() Handles ClearAllPointsToolStripMenuItem.Click
-        ' Each removal raises RowsRemoved, which updates the counter and the empty overlay.
-        While (testGrid.Rows.Count <> 0)
-            testGrid.Rows.RemoveAt(0)
-        End While
+        ' Clearing the bound table raises TableCleared, which updates the counter and the empty
+        ' overlay.
+        PressureForm.testPoints.Clear()
         ' This also covers an already empty grid, where no RowsRemoved event fires.
         PressureForm.TBmemoryLbl.Text = testGrid.Rows.Count
     End Sub
@@ -120,7 +125,9 @@ Public Class TestBuilder
     ''' emptylbl sits above testGrid in z-order, so showing it hides the grid when there are no
     ''' rows.
     ''' </summary>
-    Private Sub testGrid_RowsRemoved(ByVal sender As Object, ByVal e As System.EventArgs) Handles testGrid.RowsRemoved, testGrid.RowsAdded
+    Private Sub testGrid_RowsRemoved(ByVal sender As Object, ByVal e As System.EventArgs) Handles testGrid.RowsRemoved, testGrid.RowsAdded, testGrid.DataBindingComplete, points.RowChanged, points.TableCleared
+        ' A closed Test Builder stays subscribed to the table.
+        If IsDisposed Then Exit Sub
         PressureForm.TBmemoryLbl.Text = testGrid.Rows.Count
         If testGrid.Rows.Count > 0 Then
             emptylbl.Visible = False

@@ -2,13 +2,22 @@ Public Class frmGravity
 
     Public FullSize As System.Drawing.Size
     Public startSize As System.Drawing.Size
+    ' The client size of the design, read before the window exists: Mono then draws a caption
+    ' and a border that the form's Size leaves no room for.
+    Private designedClientSize As System.Drawing.Size
+
+    Public Sub New()
+        InitializeComponent()
+        designedClientSize = Me.ClientSize
+    End Sub
 
     ''' <summary>
     ''' Runs on Shown, so the growth is visible; FullSize must be read before Me.Size is shrunk.
     ''' </summary>
     Private Sub frmGravity_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
 
-        FullSize = Me.Size
+        ' The designed client area and the frame the window has (on .NET this is Me.Size).
+        FullSize = designedClientSize + Me.Size - Me.ClientSize
 
         startSize = PressureForm.btnGravity.Size
 

@@ -1,9 +1,19 @@
 Public Class frmGravityCalc
     Public StartSize As Size
     Public FullSize As Size
+    ' The client size of the design, read before the window exists: Mono then draws a caption
+    ' and a border that the form's Size leaves no room for.
+    Private designedClientSize As Size
+
+    Public Sub New()
+        InitializeComponent()
+        designedClientSize = Me.ClientSize
+    End Sub
     Private Sub frmGravityCalc_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         StartSize = Me.MinimumSize
-        FullSize = Me.MaximumSize
+        ' The designed client area and the frame the window has (on .NET this is MaximumSize).
+        FullSize = designedClientSize + Me.Size - Me.ClientSize
+        Me.MaximumSize = FullSize
 
         'animates the size increase of the form
         Dim sizeDelta As Size = FullSize - StartSize

@@ -131,6 +131,28 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub CtrlCCopiesTheCurrentPoint()
+        Dim f = Ui.Demo()
+        Dim ctrlC = Function()
+                        Dim key As New KeyEventArgs(Keys.Control Or Keys.C)
+                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {key})
+                        Assert.True(key.Handled)
+                        Return Clipboard.GetText()
+                    End Function
+        Ui.Run(Sub()
+                   f.txtTarget.Text = "57.3"
+                   f.ReCalcForm(f.txtTarget, EventArgs.Empty)
+                   f.txtTarget.Focus()
+                   f.txtTarget.SelectAll()
+                   Assert.StartsWith("57.3" & vbTab & "57.4925" & vbTab & "0.011" & vbTab & "bar" & vbTab & "3,4,6,7,10" & vbTab, ctrlC())
+                   f.TargetContrlPnl.SelectedTab = f.WeightStackPnl
+                   f.txtCode.Text = "1-3"
+                   f.ReCalcForm(f.txtCode, EventArgs.Empty)
+                   Assert.StartsWith("-" & vbTab & "129.978" & vbTab & "0.025" & vbTab & "bar" & vbTab & "1,2,3" & vbTab, ctrlC())
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TestBuilderRowsAndColumnOptions()
         Dim f = Ui.Demo()
         Ui.Run(Sub()
@@ -140,24 +162,29 @@ Public Class JobTests
                    Next
                    Dim tb = Ui.Forms.TestBuilder
                    Dim shown = Function() tb.testGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Target Pressure").Value)).ToArray()
+                   Dim points = Function() f.testPoints.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Target Pressure"))).ToArray()
                    Assert.Equal({"20", "100", "150"}, shown())
+                   Assert.Equal("3", f.TBmemoryLbl.Text)
+                   Assert.False(tb.emptylbl.Visible)
                    tb.testGrid.ClearSelection()
                    tb.testGrid.Rows(2).Selected = True
                    tb.MoveUpToolStripMenuItem.PerformClick()
                    Assert.Equal({"20", "150", "100"}, shown())
-                   ' Mono's grid drops a bound row from its view only, so only the count is compared.
                    tb.DeleteSelectedPointToolStripMenuItem.PerformClick()
-                   Assert.Equal(2, tb.testGrid.Rows.Count)
+                   Assert.Equal({"20", "100"}, points())
+                   Assert.Equal({"20", "100"}, shown())
+                   Assert.Equal("2", f.TBmemoryLbl.Text)
                    Ui.Forms.TBoptions.Show(tb)
                    Dim options = DirectCast(Ui.Forms.TBoptions.TBoptionsGrid.DataSource, DataTable)
                    options.Rows.Cast(Of DataRow)().First(Function(r) CStr(r(0)) = "Certificate")(1) = False
                    Ui.Forms.TBoptions.OK_Button.PerformClick()
                    Assert.False(tb.testGrid.Columns("Certificate").Visible)
                    Assert.Equal("False", XDocument.Load(Ui.DataFile).Descendants("column").First(Function(c) c.Element("colName").Value = "Certificate").Element("colShow").Value)
-                   f.ResetTB.PerformClick()
+                   tb.ClearAllPointsToolStripMenuItem.PerformClick()
                    Assert.Empty(shown())
-                   Assert.Equal(0, f.testPoints.Rows.Count)
+                   Assert.Empty(points())
                    Assert.Equal("Empty", f.TBmemoryLbl.Text)
+                   Assert.True(tb.emptylbl.Visible)
                End Sub)
     End Sub
 
@@ -177,11 +204,10 @@ Public Class JobTests
                    Assert.Equal(2.5, f.Units("hand (custom)"))
                    Assert.Equal("hand (custom)", f.cboUnits.SelectedItem)
                    Assert.Equal("2.5", XDocument.Load(Ui.DataFile).Root.Element("units").Element("unitconversion").Element("Factor").Value)
-                   ' Mono raises SelectedIndexChanged when the selected item is removed, which the
-                   ' program's handler does not expect: another unit is chosen first.
-                   f.cboUnits.SelectedItem = "kPa"
+                   ' Removed while it is selected, the combo falls back to its first unit.
                    u.UnitsGrid.Rows(0).Selected = True
                    u.DeleteUnit.PerformClick()
+                   Assert.Equal(0, f.cboUnits.SelectedIndex)
                    Assert.False(f.Units.ContainsKey("hand (custom)"))
                    Assert.DoesNotContain("hand (custom)", f.cboUnits.Items.Cast(Of String)())
                    Assert.Empty(XDocument.Load(Ui.DataFile).Root.Element("units").Elements())
@@ -189,12 +215,56 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub ImportingCustomUnitsIntoATesterDataFile()
+        Dim f = Ui.Demo()
+        Dim file = Path.Combine(Ui.DataDir, "units.aplx")
+        Call New XDocument(New XElement("aplxdata", New XElement("units", New XElement("unitconversion", New XAttribute("Unit", "halfbar (custom)"),
+            New XElement("Unit", "halfbar"), New XElement("Factor", "50"), New XElement("Reference", "user defined"))))).Save(file)
+        Ui.Answer(file)
+        Ui.Run(Sub() f.CustomUnitsToolStripMenuItem1.PerformClick())
+        Assert.EndsWith(": Open", Assert.Single(Ui.TakeDialogs()))
+        ' The units are read at the next start, under the name the units form gives them.
+        f = Ui.Start(False, "Register Later")
+        Assert.Equal({"prodRegistration: Product Registration"}, Ui.TakeDialogs())
+        Ui.Run(Sub()
+                   Assert.Equal(50.0, f.Units("halfbar (custom)"))
+                   Dim data = XDocument.Load(Ui.DataFile)
+                   Assert.Equal({"bar", "kPa"}, data.Descendants("weightset").Elements("units").Select(Function(x) x.Value))
+                   Assert.Equal("halfbar", data.Root.Element("units").Element("unitconversion").Element("Unit").Value)
+                   Dim u = Ui.Forms.frmUserUnit
+                   u.Show()
+                   u.UnitsGrid.Rows(0).Selected = True
+                   u.DeleteUnit.PerformClick()
+                   Assert.False(f.Units.ContainsKey("halfbar (custom)"))
+                   Assert.Empty(XDocument.Load(Ui.DataFile).Root.Element("units").Elements())
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SettingGravityAndTheLatitudeFormula()
         Dim f = Ui.Demo()
+        ' The gravity button opens the dialog, which grows to show its whole designed client area.
+        Ui.Answer("Cancel")
+        Ui.Run(Sub() f.btnGravity.PerformClick())
+        Assert.Equal({"frmGravity: "}, Ui.TakeDialogs())
         Ui.Run(Sub()
-                   Dim g = Ui.Forms.frmGravity
-                   g.Show()
-                   Application.DoEvents()
+                   Using designed As New frmGravity()
+                       Assert.Equal(designed.ClientSize, Ui.Forms.frmGravity.ClientSize)
+                   End Using
+               End Sub)
+        Dim g = Ui.Run(Function()
+                           Ui.Forms.frmGravity.Show()
+                           Application.DoEvents()
+                           Return Ui.Forms.frmGravity
+                       End Function)
+        ' More... opens the calculator, which grows until its buttons show.
+        Ui.Answer("Cancel")
+        Ui.Run(Sub() g.btnMore.PerformClick())
+        Assert.Equal({"frmGravityCalc: "}, Ui.TakeDialogs())
+        Ui.Run(Sub()
+                   Using designed As New frmGravityCalc()
+                       Assert.Equal(designed.ClientSize, Ui.Forms.frmGravityCalc.ClientSize)
+                   End Using
                    Dim calc = Ui.Forms.frmGravityCalc
                    calc.Show()
                    calc.txtLatitude.Text = "45"
@@ -371,6 +441,8 @@ Public Class JobTests
         Ui.Run(Sub() f.ContactInformationToolStripMenuItem.PerformClick())
         Assert.Equal({"AboutBox1: About", "frmContact: Contact Information"}, Ui.TakeDialogs())
         Assert.Equal("Version " & VersionNumber(), Ui.Run(Function() Ui.Forms.AboutBox1.LabelVersion.Text))
+        ' Help > Help and the ? buttons open the help file beside the program.
+        Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources", "mivolinhlp.chm")))
     End Sub
 
 End Class

@@ -99,6 +99,12 @@ Public NotInheritable Class Ui
                 Dim boxText = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Dim boxButtons = f.GetType().GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Dialogs.Add(If(boxText Is Nothing, f.Name & ": " & f.Text, "MsgBox: " & CStr(boxText.GetValue(f))))
+                ' A file dialog is answered with a path, typed in its file name box and opened.
+                Dim nameBox = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                If nameBox IsNot Nothing AndAlso caption IsNot Nothing AndAlso Path.IsPathRooted(caption) Then
+                    nameBox.Text = caption
+                    caption = "Open"
+                End If
                 Dim all = If(boxButtons Is Nothing, Buttons(f), CType(boxButtons.GetValue(f), Button()).Where(Function(b) b IsNot Nothing))
                 Dim button = all.FirstOrDefault(Function(b) b.Text.Replace("&", "") = caption)
                 If button IsNot Nothing Then
