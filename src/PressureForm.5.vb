@@ -569,7 +569,7 @@ Partial Public Class PressureForm
 
     Private Sub GravityToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GravityToolStripMenuItem.Click
         ' The menu item and the button share one handler.
-        Button1_Click(GravityToolStripMenuItem, e)
+        btnGravity_Click(GravityToolStripMenuItem, e)
     End Sub
 
 

@@ -243,6 +243,12 @@ Public Class JobTests
     <Fact>
     Public Sub SettingGravityAndTheLatitudeFormula()
         Dim f = Ui.Demo()
+        Dim before = Ui.Run(Function()
+                                f.TargetContrlPnl.SelectedTab = f.WeightStackPnl
+                                f.txtCode.Text = "1,3"
+                                f.ReCalcForm(f.txtCode, EventArgs.Empty)
+                                Return CDbl(f.lblPressure.Text)
+                            End Function)
         ' The gravity button opens the dialog, which grows to show its whole designed client area.
         Ui.Answer("Cancel")
         Ui.Run(Sub() f.btnGravity.PerformClick())
@@ -277,6 +283,14 @@ Public Class JobTests
                    g.btnOK.PerformClick()
                    Assert.Equal(9.805882, f.TP.Gravity)
                    Assert.StartsWith("9.805882 ± 0.00049", f.btnGravity.Text)
+               End Sub)
+        ' Manage > Gravity opens the dialog beside the button, and the pressure follows its OK.
+        Ui.Answer("OK")
+        Ui.Run(Sub() f.GravityToolStripMenuItem.PerformClick())
+        Assert.Equal({"frmGravity: "}, Ui.TakeDialogs())
+        Ui.Run(Sub()
+                   Assert.Equal(f.btnGravity.PointToScreen(New Point(-10, -10)), Ui.Forms.frmGravity.Location)
+                   Assert.InRange(CDbl(f.lblPressure.Text) / (before * 9.805882 / 9.80665), 0.99999, 1.00001)
                End Sub)
     End Sub
 
