@@ -72,7 +72,7 @@ Module Module1
                     maxin = specPoint.max
                 End If
 
-                If pressInkPa > specPoint.min And pressInkPa <= specPoint.max Then
+                If pressInkPa >= specPoint.min And pressInkPa <= specPoint.max Then
                     'get best spec
                     If matchSpec Is Nothing Then
                         matchSpec = specPoint
@@ -85,7 +85,8 @@ Module Module1
             Next
 
             If matchSpec Is Nothing Then
-                Dim pIstarget As Double
+                ' Not a number until a near end is found, so a point far out matches no spec.
+                Dim pIstarget As Double = Double.NaN
                 If minin * 0.9 <= pressInkPa And minin > pressInkPa Then
                     pIstarget = minin
                 End If
@@ -613,7 +614,7 @@ Module Module1
                 If ThisPoint.Piston.FluidDensity > 10 Then
                     HeadCorrection = Val(ThisPoint.Head) * ThisPoint.Gravity * (Val(ThisPoint.Piston.FluidDensity) - 1.2) / 1000000
                 Else
-                    HeadCorrection = Val(ThisPoint.Target) * ThisPoint.Head * 0.0000001118
+                    HeadCorrection = Val(ThisPoint.Target) * ThisPoint.UnitFactor * ThisPoint.Head * 0.0000001118
                 End If
 
                 temp = (ThisPoint.Target + ThisPoint.Tolerance) * ThisPoint.UnitFactor - HeadCorrection
@@ -664,6 +665,7 @@ Module Module1
                         ThisPoint.Pressure = 0
                         ThisPoint.Code = ""
                         ThisPoint.TrimMass = 0
+                        If WasInverted Then ThisPoint.Target = -1 * ThisPoint.Target
                         Exit Sub
 
                     End If
@@ -688,6 +690,8 @@ Module Module1
                     ThisPoint.Pressure = 0
                     ThisPoint.Code = ""
                     ThisPoint.TrimMass = 0
+                    ' A vacuum target gets its sign back, as after a found stack.
+                    If WasInverted Then ThisPoint.Target = -1 * ThisPoint.Target
                     Exit Sub
                 End If
 
@@ -751,7 +755,7 @@ Module Module1
             PistonHeadCorrectionUnc = (((ThisPoint.HeadUnc / 1.73) * (ThisPoint.Piston.FluidDensity - 1.2) * ThisPoint.Gravity) / 1000000)
             FluidDensityUnc = (0.01 * ThisPoint.Piston.FluidDensity / 1.73) * ThisPoint.Gravity * 200 * 0.000001
         Else
-            PistonHeadCorrectionUnc = (ThisPoint.HeadUnc / 1.73) * 0.0000001118
+            PistonHeadCorrectionUnc = (ThisPoint.HeadUnc / 1.73) * 0.0000001118 * temp
             FluidDensityUnc = 0
         End If
 
@@ -952,5 +956,45 @@ Module Module1
 
     End Function
 
+    ' WinVerifyTrust's file and request records (WINTRUST_FILE_INFO, WINTRUST_DATA).
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, CharSet:=Runtime.InteropServices.CharSet.Unicode)>
+    Private Class WinTrustFileInfo
+        Public cbStruct As Integer = Runtime.InteropServices.Marshal.SizeOf(GetType(WinTrustFileInfo))
+        Public pcwszFilePath As String
+        Public hFile, pgKnownSubject As IntPtr
+    End Class
+
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential)>
+    Private Class WinTrustData
+        Public cbStruct As Integer = Runtime.InteropServices.Marshal.SizeOf(GetType(WinTrustData))
+        Public pPolicyCallbackData, pSIPClientData As IntPtr
+        Public dwUIChoice As Integer = 2 'no user interface
+        Public fdwRevocationChecks As Integer = 0
+        Public dwUnionChoice As Integer = 1 'a file
+        Public pFile As IntPtr
+        Public dwStateAction As Integer = 0
+        Public hWVTStateData, pwszURLReference As IntPtr
+        Public dwProvFlags, dwUIContext As Integer
+    End Class
+
+    Private Declare Unicode Function WinVerifyTrust Lib "wintrust.dll" (ByVal hwnd As IntPtr, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStruct)> ByVal pgActionID As Guid, ByVal pWVTData As WinTrustData) As Integer
+
+    ''' <summary>
+    ''' True when Windows finds the file's Authenticode signature valid, from a trusted publisher,
+    ''' and the file unaltered since it was signed. Where there is no wintrust.dll it throws.
+    ''' </summary>
+    Function IsTrustedFile(ByVal fileName As String) As Boolean
+        Dim fileInfo As New WinTrustFileInfo With {.pcwszFilePath = fileName}
+        Dim data As New WinTrustData
+        data.pFile = Runtime.InteropServices.Marshal.AllocHGlobal(fileInfo.cbStruct)
+        Try
+            Runtime.InteropServices.Marshal.StructureToPtr(fileInfo, data.pFile, False)
+            ' WINTRUST_ACTION_GENERIC_VERIFY_V2; 0 means trusted.
+            Return WinVerifyTrust(IntPtr.Zero, New Guid("00AAC56B-CD44-11d0-8CC2-00C04FC295EE"), data) = 0
+        Finally
+            Runtime.InteropServices.Marshal.DestroyStructure(data.pFile, GetType(WinTrustFileInfo))
+            Runtime.InteropServices.Marshal.FreeHGlobal(data.pFile)
+        End Try
+    End Function
 
 End Module

@@ -35,17 +35,21 @@ Partial Public Class PressureForm
 
         If myData.Descendants("pressurebalance").Count = 0 Then
             Dim r As DialogResult = firstUseFrm.ShowDialog()
-            If r = Windows.Forms.DialogResult.Cancel Then Me.Dispose()
+            If r = Windows.Forms.DialogResult.Cancel Then
+                Me.Dispose()
+                Exit Sub
+            End If
 
         End If
 
         'Look for any new CALVETO files and import those
         Try
             For Each calvetoFile As String In Directory.GetFiles(aplfileDir & "\Inbox\", "*.calveto")
+                ' A file of the same name from an earlier import is replaced.
                 If ImportCALVETOFile(calvetoFile, False) Then
-                    File.Move(calvetoFile, aplfileDir & "\Processed\" & Path.GetFileName(calvetoFile))
+                    My.Computer.FileSystem.MoveFile(calvetoFile, aplfileDir & "\Processed\" & Path.GetFileName(calvetoFile), True)
                 Else
-                    File.Move(calvetoFile, aplfileDir & "\Failed\" & Path.GetFileName(calvetoFile))
+                    My.Computer.FileSystem.MoveFile(calvetoFile, aplfileDir & "\Failed\" & Path.GetFileName(calvetoFile), True)
                 End If
 
             Next
@@ -186,6 +190,8 @@ hideObselete = item.Element(XName.Get("hideObs", "")).Value
                             Try
                                 'download application and install
                                 My.Computer.Network.DownloadFile("https://updates.example/MivoLin2Installer.exe", aplfileDir & "\CALVETO2download.exe", "anonymous", "", False, 20000, True)
+                                ' The installer is started only when Windows finds it signed by a trusted publisher and unaltered.
+                                If Not IsTrustedFile(aplfileDir & "\CALVETO2download.exe") Then Throw New Security.SecurityException("The update is not signed.")
                                 install = True
 
                             Catch

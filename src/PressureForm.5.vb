@@ -339,6 +339,8 @@ Partial Public Class PressureForm
         End If
 
         TP.WeightSet = currentWeightSet
+        ' With no weight set chosen there is no stack to show.
+        If currentWeightSet Is Nothing Then Exit Sub
 
         ShowStackGraphic()
 
@@ -353,8 +355,8 @@ Partial Public Class PressureForm
 
         ' The off-nominal tolerance comes from the last weight in the array, so it depends on the
         ' order of weights in the file. For example, NomP 0.5 × NomPFactor 2 × getUnitConversion
-        ' 100000 / UnitFactor 100000 gives 1.
-        txtOffNominalTolerance.Text = TP.WeightSet.Weights(TP.WeightSet.Weights.Count - 1).NomP * TP.Piston.NomPFactor * getUnitConversion(TP.WeightSet.units) / TP.UnitFactor
+        ' 100000 / UnitFactor 100000 gives 1. A set with no weights leaves it as it is.
+        If TP.WeightSet.Weights.Count > 0 Then txtOffNominalTolerance.Text = TP.WeightSet.Weights(TP.WeightSet.Weights.Count - 1).NomP * TP.Piston.NomPFactor * getUnitConversion(TP.WeightSet.units) / TP.UnitFactor
 
 
     End Sub

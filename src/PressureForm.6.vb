@@ -171,6 +171,10 @@ Partial Public Class PressureForm
         Dim shapeContainerWt As New Microsoft.VisualBasic.PowerPacks.ShapeContainer
         WeightColor = Color.Gray
 
+        ' The last stack's boxes, labels and shapes are disposed, so their handles are freed.
+        For Each oldControl As Control In WeightsPanel.Controls.Cast(Of Control)().ToArray()
+            oldControl.Dispose()
+        Next
         WeightsPanel.Controls.Clear()
 
         'resize all the arrays for this weight set.

@@ -74,9 +74,11 @@ Partial Public Class PressureForm
             MsgBox("The increment must not be zero")
             Exit Sub
         Else
-            Dim min As Double
-            Dim max As Double
-            Dim incr As Double
+            ' Decimal keeps steps such as 0.1 exact, so each point is the value typed and the
+            ' maximum is reached.
+            Dim min As Decimal
+            Dim max As Decimal
+            Dim incr As Decimal
             If RisingRadio.Checked Then
                 min = minP.Text
                 max = maxP.Text
@@ -96,7 +98,7 @@ Partial Public Class PressureForm
 
             ' Points are appended after any existing rows; Reset clears the list. When minimum
             ' equals maximum a single point is added.
-            For setPoint As Double = min To max Step incr
+            For setPoint As Decimal = min To max Step incr
                 pointsList.Rows.Add(setPoint)
             Next
 
@@ -125,6 +127,8 @@ Partial Public Class PressureForm
         Dim pointInMenuScreenPos = owner.PointToScreen(New Point(0, 0))
         Dim pointInGridScreenPos = pointsList.PointToScreen(New Point(0, 0))
         Dim hti = pointsList.HitTest(pointInMenuScreenPos.X - pointInGridScreenPos.X, pointInMenuScreenPos.Y - pointInGridScreenPos.Y)
+        ' Below the rows there is no point to insert before.
+        If hti.RowIndex < 0 Then Exit Sub
 
         Dim rw As DataGridViewRow = pointsList.Rows(hti.RowIndex)
         pointsList.Rows.Insert(hti.RowIndex)
@@ -149,8 +153,9 @@ Partial Public Class PressureForm
         Dim pointInMenuScreenPos = owner.PointToScreen(New Point(0, 0))
         Dim pointInGridScreenPos = pointsList.PointToScreen(New Point(0, 0))
         Dim hti = pointsList.HitTest(pointInMenuScreenPos.X - pointInGridScreenPos.X, pointInMenuScreenPos.Y - pointInGridScreenPos.Y)
-        ' The grid's uncommitted new row cannot be removed, so it is left in place.
-        If Not pointsList.Rows(hti.RowIndex).IsNewRow Then
+        ' The grid's uncommitted new row cannot be removed, so it is left in place, and below the
+        ' rows there is no point.
+        If hti.RowIndex >= 0 AndAlso Not pointsList.Rows(hti.RowIndex).IsNewRow Then
             pointsList.Rows.Remove(pointsList.Rows(hti.RowIndex))
         End If
 
@@ -172,7 +177,7 @@ Partial Public Class PressureForm
 
 
         ' An InvalidCastException in the loop, such as a non-numeric tolerance, ends the click
-        ' with nothing added to testPoints; highlights already set stay.
+        ' with a message and nothing added to testPoints; highlights already set stay.
         Try
 
             'clone points related to a batch in multipoint mode into the Tempdatatable
@@ -343,6 +348,7 @@ Partial Public Class PressureForm
 
 
         Catch err2 As InvalidCastException 'need an exception here if no target points are entered in the datarid view
+            MsgBox("The points could not be added: check that the tolerance and each point are numbers.")
         End Try
 
     End Sub
@@ -386,8 +392,8 @@ Partial Public Class PressureForm
     Private Sub pointsList_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles pointsList.CellClick
 
         ' Clicking the placeholder clears it before editing starts, so typed text does not follow
-        ' it.
-        If CStr(pointsList.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) = "Enter a new value" Then
+        ' it. A click on a header is not on a row.
+        If e.RowIndex >= 0 AndAlso CStr(pointsList.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) = "Enter a new value" Then
             pointsList.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = ""
             pointsList.BeginEdit(False)
         End If
@@ -421,7 +427,7 @@ Partial Public Class PressureForm
     End Sub
 
     Private Sub BatchRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MultiPanel.Visible = False Then ' if the panel is in singlepoint switch to multipoint
+        If MultiPanel.Enabled = False Then ' if the panel is in singlepoint switch to multipoint
             snglmultiBtn.PerformClick()
         End If
 

@@ -15,6 +15,7 @@ Partial Public Class PressureForm
         Dim stream As Stream = Nothing
         Try
             Dim reader As System.IO.StreamReader = New StreamReader(fileName)
+            stream = reader.BaseStream
             Dim nxml As XmlDocument = New XmlDocument
             Dim rootNode As XmlNode = nxml.CreateElement("aplxdata")
             Dim pbNode As XmlNode = nxml.CreateElement("pressurebalance")
@@ -95,7 +96,7 @@ Partial Public Class PressureForm
                     Dim stamped As Boolean = True
                     Dim wsNode As XmlNode = nxml.CreateElement("weightset")
                     pbNode.AppendChild(wsNode)
-                    wsNode.AppendChild(oneType)
+                    wsNode.AppendChild(oneType.Clone)
                     For Each val As String In weightSetFormat
                         If val = "alphanum" Then
                             Dim tst As String = reader.ReadLine
@@ -309,7 +310,8 @@ Partial Public Class PressureForm
                                     newIntance = True
                                     Exit For
                                 ElseIf result = MsgBoxResult.Cancel Then
-                                    Exit For
+                                    reader.Close()
+                                    Return False
                                 End If
                             End If
                         End If

@@ -188,7 +188,7 @@ Partial Public Class PressureForm
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox("The point could not be added or copied. Error: " & ex.Message)
         End Try
     End Sub
 

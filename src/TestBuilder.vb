@@ -45,6 +45,7 @@ Public Class TestBuilder
                 ' The Tick handler restores the menu text after one second.
                 tim1.Interval = 1000
                 CopyToClipboardToolStripMenuItem.Text = "      Copied     "
+                RemoveHandler tim1.Tick, AddressOf Me.hideLbl
                 AddHandler tim1.Tick, AddressOf Me.hideLbl
                 tim1.Start()
             End If

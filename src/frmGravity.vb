@@ -61,7 +61,11 @@ Public Class frmGravity
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         With PressureForm
 
-            ' CDbl throws on empty or non-numeric text, leaving the dialog open.
+            ' Both numbers are checked before either is stored; a bad one leaves the dialog open.
+            If Not IsNumeric(txtGrav.Text) Or Not IsNumeric(txtGravUnc.Text) Then
+                MsgBox("Gravity and its uncertainty must be numbers")
+                Exit Sub
+            End If
             .TP.Gravity = CDbl(txtGrav.Text)
             .TP.GravityUnc = CDbl(txtGravUnc.Text)
             .btnGravity.Text = NumStr(.TP.Gravity, 7) & " " & Chr(177) & " " & txtGravUnc.Text & " m/s" & Chr(178)

@@ -20,7 +20,8 @@ Public Class frmUserUnit
             Exit Sub
         End If
 
-        PressureForm.Units.Add(txtUnitname.Text & " (custom)", Val(txtConversion.Text))
+        ' CDbl reads the number as IsNumeric does above, and as the start reads the saved text.
+        PressureForm.Units.Add(txtUnitname.Text & " (custom)", CDbl(txtConversion.Text))
         PressureForm.cboUnits.Items.Add(txtUnitname.Text & " (custom)")
 
         'Save the changes
@@ -60,7 +61,8 @@ Public Class frmUserUnit
             MsgBox(ex.Message)
         End Try
         PressureForm.cboUnits.SelectedItem = txtUnitname.Text & " (custom)"
-        ResetText()
+        txtUnitname.ResetText()
+        txtConversion.ResetText()
         populateTable()
 
     End Sub

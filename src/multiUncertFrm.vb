@@ -6,6 +6,7 @@ Public Class multiUncertFrm
     Private Sub multiUncertFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         tim.Interval = 5000
         ' Timeout reuses the click handler, closing the pop-up the same way.
+        RemoveHandler tim.Tick, AddressOf multiUncertFrm_Click
         AddHandler tim.Tick, AddressOf multiUncertFrm_Click
         tim.Start()
     End Sub

@@ -23,6 +23,8 @@ Public Class JobTests
         Dim f = Ui.Start(True, "Register Later", "Cancel")
         Assert.Equal({"prodRegistration: Product Registration", "firstUseFrm: Welcome"}, Ui.TakeDialogs())
         Assert.True(Ui.Run(Function() f.IsDisposed))
+        ' The start goes no further once the window is gone.
+        Assert.Equal(0, Ui.Run(Function() f.testPoints.Columns.Count))
     End Sub
 
     <Fact>
@@ -34,6 +36,10 @@ Public Class JobTests
                    Assert.Equal("H1001", f.TestSN.Text)
                    Assert.Equal("Mineral Oil", f.cboFluid.Text)
                    Assert.Equal("bar", f.cboUnits.SelectedItem)
+                   ' With no weight set chosen nothing is worked out.
+                   f.cboWeightSet.SelectedIndex = -1
+                   Assert.Null(f.TP.WeightSet)
+                   f.cboWeightSet.SelectedIndex = 0
                    ' Loading the demo again adds no second copy.
                    f.LoadDemoToolStripMenuItem.PerformClick()
                    Assert.Equal(2, XDocument.Load(Ui.DataFile).Descendants("pressurebalance").Count)
@@ -111,6 +117,18 @@ Public Class JobTests
                    Assert.Equal({"250", "150", "50"}, points())
                    f.Reset.PerformClick() : f.RiseFallRadio.Checked = True : f.Generate.PerformClick()
                    Assert.Equal({"50", "150", "250", "150", "50"}, points())
+                   ' A step of a tenth lists the values typed, up to the maximum.
+                   f.Reset.PerformClick() : f.RisingRadio.Checked = True
+                   f.minP.Text = "0" : f.maxP.Text = "0.3" : f.incrP.Text = "0.1"
+                   f.Generate.PerformClick()
+                   Assert.Equal({"0", "0.1", "0.2", "0.3"}, points())
+                   ' A click on the header, or the menu below the rows, touches no point.
+                   GetType(PressureForm).GetMethod("pointsList_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.pointsList, New DataGridViewCellEventArgs(0, -1)})
+                   f.ContextMenuStrip1.Show(f.pointsList, New Point(5, f.pointsList.Height - 5))
+                   f.InsertPointToolStripMenuItem.PerformClick()
+                   f.DeletePointToolStripMenuItem.PerformClick()
+                   f.ContextMenuStrip1.Close()
+                   Assert.Equal({"0", "0.1", "0.2", "0.3"}, points())
                    f.Reset.PerformClick()
                    f.txtTolerance.Text = "0.05"
                    For Each p In {"100", "250", "100.37"}
@@ -199,11 +217,11 @@ Public Class JobTests
                    Dim u = Ui.Forms.frmUserUnit
                    u.Show()
                    u.txtUnitname.Text = "hand"
-                   u.txtConversion.Text = "2.5"
+                   u.txtConversion.Text = "2,500.5"
                    u.btnAdd.PerformClick()
-                   Assert.Equal(2.5, f.Units("hand (custom)"))
+                   Assert.Equal(2500.5, f.Units("hand (custom)"))
                    Assert.Equal("hand (custom)", f.cboUnits.SelectedItem)
-                   Assert.Equal("2.5", XDocument.Load(Ui.DataFile).Root.Element("units").Element("unitconversion").Element("Factor").Value)
+                   Assert.Equal("2,500.5", XDocument.Load(Ui.DataFile).Root.Element("units").Element("unitconversion").Element("Factor").Value)
                    ' Removed while it is selected, the combo falls back to its first unit.
                    u.UnitsGrid.Rows(0).Selected = True
                    u.DeleteUnit.PerformClick()
@@ -263,6 +281,15 @@ Public Class JobTests
                            Application.DoEvents()
                            Return Ui.Forms.frmGravity
                        End Function)
+        ' A gravity without an uncertainty is refused whole, and the dialog stays open.
+        Ui.Answer("OK")
+        Ui.Run(Sub()
+                   g.txtGrav.Text = "9.8"
+                   g.txtGravUnc.Text = ""
+                   g.btnOK.PerformClick()
+               End Sub)
+        Assert.Equal({"MsgBox: Gravity and its uncertainty must be numbers"}, Ui.TakeDialogs())
+        Assert.Equal(9.80665, Ui.Run(Function() f.TP.Gravity))
         ' More... opens the calculator, which grows until its buttons show.
         Ui.Answer("Cancel")
         Ui.Run(Sub() g.btnMore.PerformClick())
@@ -342,6 +369,12 @@ Public Class JobTests
     <Fact>
     Public Sub ImportingTesterFilesMarksTheOlderObsolete()
         Dim f = Ui.Demo()
+        ' Cancel on a tester of the same certificate date imports nothing.
+        Dim sameDate = TesterFile("SAME-1", XDocument.Load(Ui.DataFile).Descendants("certDate").First().Value)
+        Ui.Answer("Cancel")
+        Assert.False(Ui.Run(Function() f.ImportCALVETOFile(sameDate, True)))
+        Assert.StartsWith("MsgBox: This file contains a tester that is already loaded", Assert.Single(Ui.TakeDialogs()))
+        Assert.Equal(2, XDocument.Load(Ui.DataFile).Descendants("pressurebalance").Count)
         Ui.Run(Sub()
                    ' A newer certificate of a loaded tester is added and the loaded one marked obsolete;
                    ' an older one is added marked obsolete itself.
@@ -354,19 +387,29 @@ Public Class JobTests
                End Sub)
     End Sub
 
-    <Fact>
-    Public Sub ImportingTheOlderTextFormat()
-        Dim f = Ui.Demo()
+    ''' <summary>A tester file in the older text format, with two weight sets.</summary>
+    Private Shared Function OldTextFile() As String
         Dim file = Path.Combine(Ui.DataDir, "old.calveto")
         IO.File.WriteAllLines(file, {"Piston 1", "Acme Gauges", "DW-60", "T-77", "9.80665", "-", "DW-60 Oil", "PS-77", "4.9033", "-",
                                      "500", "-", "0.000000004", "-", "-", "1", "CAL-77", "#03/16/2026#", "0.02", "0.1", "Piston base", "0.0000091", "Mineral Oil", "870",
                                      "No More Pistons", "Weight Set 1", "-", "Oil Set", "0", "1", "bar", "10", "60", "1", "-",
-                                     "1", "20", "1000", "0.005", "2", "10", "500", "0.003", "No More Weight Sets"})
+                                     "1", "20", "1000", "0.005", "2", "10", "500", "0.003",
+                                     "Weight Set 2", "-", "Spare Set", "0", "1", "bar", "10", "60", "1", "-", "1", "20", "1000", "0.005", "No More Weight Sets"})
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub ImportingTheOlderTextFormat()
+        Dim f = Ui.Demo()
+        Dim file = OldTextFile()
         Ui.Run(Sub()
                    Assert.True(f.ImportCALVETOFile(file, False))
                    f.updatePistonList()
                    Assert.Equal(3, f.cboModelRange.Items.Count)
                    Assert.Contains(f.cboModelRange.Items.Cast(Of Piston)(), Function(p) p.ModelRange = "DW-60 Oil" AndAlso p.Area = 4.9033)
+                   ' Each weight set keeps the design gravity.
+                   Dim sets = XDocument.Load(Ui.DataFile).Descendants("pressurebalance").Single(Function(t) t.Element("certNo").Value = "CAL-77").Elements("weightset")
+                   Assert.Equal({"9.80665", "9.80665"}, sets.Select(Function(w) w.Element("desgrav").Value))
                End Sub)
         Assert.Empty(Ui.TakeDialogs())
     End Sub
@@ -375,7 +418,10 @@ Public Class JobTests
     Public Sub SettingsAreSavedOnExitAndReadBack()
         Dim f = Ui.Demo()
         Ui.Run(Sub()
-                   f.cboModelRange.SelectedIndex = 1
+                   f.ImportCALVETOFile(OldTextFile(), False)
+                   f.updatePistonList()
+                   f.cboModelRange.SelectedIndex = 2
+                   f.cboWeightSet.SelectedIndex = 1
                    f.txtTemperature.Text = "22.5"
                    f.ReCalcForm(f.txtTemperature, EventArgs.Empty)
                End Sub)
@@ -384,7 +430,8 @@ Public Class JobTests
         f = Ui.Start(False, "Register Later")
         Assert.Equal({"prodRegistration: Product Registration"}, Ui.TakeDialogs())
         Ui.Run(Sub()
-                   Assert.Equal(1, f.cboModelRange.SelectedIndex)
+                   Assert.Equal(2, f.cboModelRange.SelectedIndex)
+                   Assert.Equal(1, f.cboWeightSet.SelectedIndex)
                    Assert.Equal("22.5", f.txtTemperature.Text)
                    Assert.Equal(22.5!, f.TP.Temperature)
                End Sub)

@@ -42,6 +42,9 @@ Public Class RuleTests
                    Assert.InRange(vacuum.Pressure, -51.0, -49.0)
                    Point(f, 50, 1)
                    Assert.False(f.lblInverted.Visible)
+                   ' With no stack for it, with or without trim masses, the target keeps its sign.
+                   Assert.Equal(-50.37, Point(f, -50.37, 0.0001).Target)
+                   Assert.Equal(-50.37, Point(f, -50.37, 0, True).Target)
                    ' The hydraulic piston cannot do vacuum and is not inverted.
                    f.cboModelRange.SelectedIndex = 0
                    Point(f, -50)
@@ -81,6 +84,9 @@ Public Class RuleTests
         Assert.Null(spec.getUnc(850))
         Assert.Null(spec.getUnc(19000))
         Assert.Null(New UncEnvSpec().getUnc(100))
+        Dim fromZero As New UncEnvSpec
+        fromZero.Add(1000, 0, 0.02, 0.5)
+        Assert.Null(fromZero.getUnc(5000))
     End Sub
 
     ''' <summary>The demo weight set whose IDs are given, with nothing loaded.</summary>
