@@ -9,7 +9,7 @@ Public Class HelpForm
         helpHTML.DocumentText = myString
     End Sub
 
-    Private Sub frmHelp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub HelpForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         navCount = 0
     End Sub
 

@@ -124,7 +124,7 @@ Partial Public Class PressureForm
             If e.Control And e.KeyCode = Keys.A Then
                 ' Ctrl+A and Ctrl+C act only while AddPoint is enabled, the same condition that
                 ' gates the button.
-                If AddPoint.Enabled = True Then AddTable_Click(sender, e)
+                If AddPoint.Enabled = True Then AddPoint_Click(sender, e)
             ElseIf e.Control And e.KeyCode = Keys.C Then
                 If AddPoint.Enabled = True Then
                     Dim setDataObject As New DataObject()

@@ -8,7 +8,7 @@ Imports System.Runtime.Serialization.Formatters.Binary
 
 Partial Public Class PressureForm
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles snglmultiBtn.Click
+    Private Sub snglmultiBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles snglmultiBtn.Click
         ' The current mode is read from MultiPanel.Enabled, so any other path that changes mode
         ' must keep it in step with the panels set here.
         If Not MultiPanel.Enabled Then
@@ -362,7 +362,7 @@ Partial Public Class PressureForm
         e.Row.Cells(0).Value = "Enter a new value"
     End Sub
 
-    Private Sub pointsList_Cell(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellParsingEventArgs) Handles pointsList.CellParsing
+    Private Sub pointsList_CellParsing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellParsingEventArgs) Handles pointsList.CellParsing
 
         ' Invalid text becomes "0", and ParsingApplied stops the grid's own parsing. The
         ' placeholder passes through so it is still skipped when the batch is built.

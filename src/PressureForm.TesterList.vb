@@ -372,7 +372,7 @@ Partial Public Class PressureForm
         frmGravity.ShowDialog()
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmpHlpBtn.Click
+    Private Sub tmpHlpBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmpHlpBtn.Click
         Help.ShowHelp(Me, Application.StartupPath + "\Resources\mivolinhlp.chm", HelpNavigator.TopicId, "100")
     End Sub
 

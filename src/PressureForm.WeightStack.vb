@@ -8,7 +8,7 @@ Imports System.Xml
 Partial Public Class PressureForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub AddTable_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddPoint.Click
+    Private Sub AddPoint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddPoint.Click
         ' Recalculate first so the row records the current TP values rather than those of the
         ' previous point.
         ReCalcForm(sender, e)

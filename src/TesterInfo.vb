@@ -12,7 +12,7 @@ Public Class TesterInfo
     ''' Runs on Shown rather than Load, so the selection is read again from PressureForm every time
     ''' the dialog is shown.
     ''' </summary>
-    Private Sub TesterInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub TesterInfo_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         currentDWT = PressureForm.getSelectedDWT
         currentPist = PressureForm.getSelectedPiston
         currentWS = PressureForm.getSelectedWeightSet

@@ -14,7 +14,7 @@ Public Class frmGravity
     ''' <summary>
     ''' Runs on Shown, so the growth is visible; FullSize must be read before Me.Size is shrunk.
     ''' </summary>
-    Private Sub frmGravity_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmGravity_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' The designed client area and the frame the window has (on .NET this is Me.Size).
         FullSize = designedClientSize + Me.Size - Me.ClientSize
@@ -47,7 +47,7 @@ Public Class frmGravity
         Me.Close()
     End Sub
 
-    Private Sub txtLatitude_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGrav.Leave, txtGravUnc.Leave
+    Private Sub txtGrav_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGrav.Leave, txtGravUnc.Leave
 
     End Sub
 

@@ -3,7 +3,7 @@ Public Class multiUncertFrm
     ''' <summary>
     ''' Runs on every activation, so the countdown starts again each time the pop-up reappears.
     ''' </summary>
-    Private Sub multiUncertFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub multiUncertFrm_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         tim.Interval = 5000
         ' Timeout reuses the click handler, closing the pop-up the same way.
         RemoveHandler tim.Tick, AddressOf multiUncertFrm_Click
@@ -16,7 +16,7 @@ Public Class multiUncertFrm
         Me.Hide()
     End Sub
 
-    Private Sub multiUncertFrm_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.LostFocus
+    Private Sub multiUncertFrm_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.LostFocus
         tim.Stop()
         Me.Hide()
     End Sub
