@@ -846,8 +846,8 @@ Module Module1
     Public ReadOnly applicationName As String = VersionNumber()
 
     Function VersionNumber() As String
-        Dim myAssembly As System.Version = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version()
-        Dim verString As String = myAssembly.Major.ToString + "." + myAssembly.Minor.ToString + "." + myAssembly.Build.ToString + "." + myAssembly.Revision.ToString
+        Dim assemblyVersion As System.Version = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version()
+        Dim verString As String = assemblyVersion.Major.ToString + "." + assemblyVersion.Minor.ToString + "." + assemblyVersion.Build.ToString + "." + assemblyVersion.Revision.ToString
         Return verString
     End Function
     Public Function Density(ByVal FluidName As String, ByVal PressurekPa As Double) As Double

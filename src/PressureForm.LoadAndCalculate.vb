@@ -70,7 +70,7 @@ Partial Public Class PressureForm
                    rapidLoad = item.Element(XName.Get("rapidLoad", "")).Value,
                    head = item.Element(XName.Get("head", "")).Value,
                    autoSave = item.Element(XName.Get("autoSave", "")).Value,
-hideObselete = item.Element(XName.Get("hideObs", "")).Value
+hideObsolete = item.Element(XName.Get("hideObs", "")).Value
 
         'Add columns to testPoint database
         With testPoints.Columns
@@ -130,7 +130,7 @@ hideObselete = item.Element(XName.Get("hideObs", "")).Value
                 If lastData(0).gravU <> "" Then TP.GravityUnc = CDbl(lastData(0).gravU)
                 If lastData(0).head <> "" Then TP.Head = CSng(lastData(0).head)
                 If lastData(0).headU <> "" Then TP.HeadUnc = CSng(lastData(0).headU)
-                If lastData(0).hideObselete <> "" Then hideObs.Checked = CBool(lastData(0).hideObselete)
+                If lastData(0).hideObsolete <> "" Then hideObs.Checked = CBool(lastData(0).hideObsolete)
 
             Catch
                 TP.Temperature = 20!

@@ -554,17 +554,17 @@ Partial Public Class PressureForm
         Dim ns As XNamespace = XNamespace.Get("")
         Dim unitElementName As XName = ns.GetName("units")
         Dim OnExitName As XName = ns.GetName("savedOnExit")
-        Dim openFileDialog1 As New SaveFileDialog
+        Dim saveFileDialog1 As New SaveFileDialog
         Dim fileStream As IO.Stream = Nothing
         Dim success As Boolean = False
 
-        openFileDialog1.Filter = "CALVETO data files(*.aplx)|*.aplx|All files (*.*)|*.*"
-        openFileDialog1.FilterIndex = 1
-        openFileDialog1.RestoreDirectory = True
-        openFileDialog1.AddExtension = True
-        openFileDialog1.DefaultExt = "aplx"
+        saveFileDialog1.Filter = "CALVETO data files(*.aplx)|*.aplx|All files (*.*)|*.*"
+        saveFileDialog1.FilterIndex = 1
+        saveFileDialog1.RestoreDirectory = True
+        saveFileDialog1.AddExtension = True
+        saveFileDialog1.DefaultExt = "aplx"
 
-        If openFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If saveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
                 Dim calvetoDoc = XDocument.Load(calvetoFilePath)
                 ' The export works on a copy, so the local file keeps its units and savedOnExit
@@ -578,7 +578,7 @@ Partial Public Class PressureForm
                 Catch ex As ArgumentNullException
 
                 End Try
-                newstream.Save(openFileDialog1.FileName())
+                newstream.Save(saveFileDialog1.FileName())
             Catch ex As Exception
                 MsgBox("CALVETO Pressure was unable to export this file.", MsgBoxStyle.Critical, "Unable to export the file")
                 Return False
@@ -595,17 +595,17 @@ Partial Public Class PressureForm
         Dim ns As XNamespace = XNamespace.Get("")
         Dim pressuresName As XName = ns.GetName("pressurebalance")
         Dim OnExitName As XName = ns.GetName("savedOnExit")
-        Dim openFileDialog1 As New SaveFileDialog
+        Dim saveFileDialog1 As New SaveFileDialog
         Dim fileStream As IO.Stream = Nothing
         Dim success As Boolean = False
 
-        openFileDialog1.Filter = "CALVETO data files(*.aplx)|*.aplx|All files (*.*)|*.*"
-        openFileDialog1.FilterIndex = 1
-        openFileDialog1.RestoreDirectory = True
-        openFileDialog1.AddExtension = True
-        openFileDialog1.DefaultExt = "aplx"
+        saveFileDialog1.Filter = "CALVETO data files(*.aplx)|*.aplx|All files (*.*)|*.*"
+        saveFileDialog1.FilterIndex = 1
+        saveFileDialog1.RestoreDirectory = True
+        saveFileDialog1.AddExtension = True
+        saveFileDialog1.DefaultExt = "aplx"
 
-        If openFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If saveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
                 Dim calvetoDoc = XDocument.Load(calvetoFilePath)
                 Dim newstream As New XDocument(calvetoDoc)
@@ -617,7 +617,7 @@ Partial Public Class PressureForm
                 Catch ex As ArgumentNullException
 
                 End Try
-                newstream.Save(openFileDialog1.FileName())
+                newstream.Save(saveFileDialog1.FileName())
             Catch ex As Exception
                 MsgBox("CALVETO Pressure was unable to export this file.", MsgBoxStyle.Critical, "Unable to export")
                 Return False

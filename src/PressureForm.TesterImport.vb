@@ -19,7 +19,7 @@ Partial Public Class PressureForm
             Dim nxml As XmlDocument = New XmlDocument
             Dim rootNode As XmlNode = nxml.CreateElement("aplxdata")
             Dim pbNode As XmlNode = nxml.CreateElement("pressurebalance")
-            Dim oneType As XmlNode = nxml.CreateElement("desgrav")
+            Dim desgravNode As XmlNode = nxml.CreateElement("desgrav")
             nxml.AppendChild(rootNode)
             rootNode.AppendChild(pbNode)
             Dim currentFile As XDocument = XDocument.Load(calvetoFilePath)
@@ -59,7 +59,7 @@ Partial Public Class PressureForm
                                     End If
                                     rangeNode.Attributes.Append(rName)
                                 ElseIf xNode.Name = "desgrav" Then
-                                    oneType.InnerText = xNode.InnerText
+                                    desgravNode.InnerText = xNode.InnerText
                                     rangeNode.AppendChild(xNode)
                                 ElseIf xNode.Name = "A0U" Or xNode.Name = "distU" Or xNode.Name = "massU" Then
                                     xNode.InnerText = xNode.InnerText * 2 'A0U and distU from the original program are in piston diameters.
@@ -96,7 +96,7 @@ Partial Public Class PressureForm
                     Dim stamped As Boolean = True
                     Dim wsNode As XmlNode = nxml.CreateElement("weightset")
                     pbNode.AppendChild(wsNode)
-                    wsNode.AppendChild(oneType.Clone)
+                    wsNode.AppendChild(desgravNode.Clone)
                     For Each val As String In weightSetFormat
                         If val = "alphanum" Then
                             Dim tst As String = reader.ReadLine
@@ -211,7 +211,7 @@ Partial Public Class PressureForm
                          'the currentDoc is opened and only new instances of the pressure balance are added to the currentDoc from the tempDoc.
             Dim newDoc As XElement = New XElement("aplxdata")
             For Each dwt In dwtest
-                Dim newIntance As Boolean = True
+                Dim newInstance As Boolean = True
 
                 Dim dwtList = From dwt2 In currentFile.Descendants(pb)
                               Select dwt2
@@ -238,11 +238,11 @@ Partial Public Class PressureForm
                                 End If
                                 If nresult = MsgBoxResult.Yes Then
                                     fileOpen = True
-                                    newIntance = False
+                                    newInstance = False
                                     dwt2.ReplaceNodes(dwt.Nodes) 'Replaces the existing dwt info with the more recent info
                                     Exit For
                                 ElseIf nresult = MsgBoxResult.No Then
-                                    newIntance = True
+                                    newInstance = True
                                     If InStr(dwt2.Elements(certNoName).Value, "OBSOLETE") = 0 Then
                                         tresult = MsgBoxResult.Yes
                                         If showPrompts Then
@@ -272,11 +272,11 @@ Partial Public Class PressureForm
                                 End If
                                 If nresult = MsgBoxResult.Yes Then
                                     fileOpen = True
-                                    newIntance = False
+                                    newInstance = False
                                     dwt2.ReplaceNodes(dwt.Nodes) 'Replaces the existing dwt info with the more recent info
                                     Exit For
                                 ElseIf nresult = MsgBoxResult.No Then
-                                    newIntance = True
+                                    newInstance = True
                                     If InStr(dwt.Elements(certNoName).Value, "OBSOLETE") = 0 Then
                                         tresult = MsgBoxResult.Yes
                                         If showPrompts Then
@@ -303,11 +303,11 @@ Partial Public Class PressureForm
                                 End If
                                 If result = MsgBoxResult.Yes Then
                                     fileOpen = True
-                                    newIntance = False
+                                    newInstance = False
                                     dwt2.ReplaceNodes(dwt.Nodes)
                                     Exit For
                                 ElseIf result = MsgBoxResult.No Then
-                                    newIntance = True
+                                    newInstance = True
                                     Exit For
                                 ElseIf result = MsgBoxResult.Cancel Then
                                     reader.Close()
@@ -316,7 +316,7 @@ Partial Public Class PressureForm
                             End If
                         End If
                     Next
-                    If newIntance Then
+                    If newInstance Then
                         fileOpen = True
                         newDoc.Add(dwt)
                     End If

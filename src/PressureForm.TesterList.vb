@@ -69,7 +69,7 @@ Partial Public Class PressureForm
         Dim xNameWeightMass As XName = xNS.GetName("Mass")
         Dim xNameWeightMassU As XName = xNS.GetName("MassU")
         Dim xNameWeightNomP As XName = xNS.GetName("Pressure")
-        Dim xNameWeightDesnity As XName = xNS.GetName("Density")
+        Dim xNameWeightDensity As XName = xNS.GetName("Density")
         Dim xNameWeightID As XName = xNS.GetName("ID")
 
         'load the file to a linq document variable
@@ -206,7 +206,7 @@ Partial Public Class PressureForm
                             tempWeightSet.Weights(Count).NomP = CDbl(wtColl.Elements(xNameWeightNomP).Value)
                             ' CInt rounds to a whole number, with halves going to the even value,
                             ' so 7850.5 becomes 7850.
-                            tempWeightSet.Weights(Count).Density = CInt(wtColl.Elements(xNameWeightDesnity).Value)
+                            tempWeightSet.Weights(Count).Density = CInt(wtColl.Elements(xNameWeightDensity).Value)
                             tempWeightSet.Weights(Count).ID = wtColl.Elements(xNameWeightID).Value
                             Count = Count + 1
                         Next
@@ -416,14 +416,14 @@ Partial Public Class PressureForm
         If Not DWTlist Is Nothing Then
             'loads a list of pistons into the combo
             For Each DWTlist_item As DWT In DWTlist
-                For Each wset As Piston In DWTlist_item.Pistons
+                For Each pistonItem As Piston In DWTlist_item.Pistons
                     If hideObs.Checked = True Then 'exclude setsets that are"OBSOLETE"
                         ' InStr returns 0 when OBSOLETE does not appear in the certificate number.
                         If InStr(DWTlist_item.CertNo, "OBSOLETE") = 0 Then 'exclude setsets that is not "OBSOLETE"
-                            cboModelRange.Items.Add(wset)
+                            cboModelRange.Items.Add(pistonItem)
                         End If
                     Else
-                        cboModelRange.Items.Add(wset)
+                        cboModelRange.Items.Add(pistonItem)
                     End If
                 Next
             Next

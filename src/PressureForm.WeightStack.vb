@@ -181,7 +181,7 @@ Partial Public Class PressureForm
         Dim nUbnd As Integer = UBound(TP.WeightSet.Weights)
         ReDim LeftHandles(nUbnd)
         ReDim RightHandles(nUbnd)
-        ReDim lblLip(nUbnd)
+        ReDim WeightLip(nUbnd)
         ReDim LongNomP(nUbnd)
         ReDim LongID(nUbnd)
         ReDim WeightLeft(nUbnd)
@@ -286,7 +286,7 @@ Partial Public Class PressureForm
             If idCharWidth * 3 > WtBox.Width - 10 Then tooWide = True
 
             WeightLeft(W) = New WeightBox
-            lblLip(W) = New WeightBox
+            WeightLip(W) = New WeightBox
 
             LongID(W) = New Label
 
@@ -307,7 +307,7 @@ Partial Public Class PressureForm
 
             AddHandler WeightLeft(W).MouseClick, AddressOf WeightClick
 
-            With lblLip(W)
+            With WeightLip(W)
                 .Top = Bottom - margin - WtBox.Height
                 .Location = New Point(Left - vRatio, Bottom)
                 ' The lip spans both columns; e.g. width 40 and vRatio 2 give (40 + 2) × 2 = 84,
@@ -358,7 +358,7 @@ Partial Public Class PressureForm
                 WeightRight(W).Font = sizeFont
             End If
 
-            WeightsPanel.Controls.Add(lblLip(W))
+            WeightsPanel.Controls.Add(WeightLip(W))
 
             With LongNomP(W)
                 If res Then .Text = CStr(nomPStr)
@@ -520,11 +520,11 @@ Partial Public Class PressureForm
             If TP.WeightSet.Weights(W).Loaded = True Then
                 WeightRight(W).BackColor = System.Drawing.Color.DarkRed
                 WeightLeft(W).BackColor = System.Drawing.Color.DarkRed
-                lblLip(W).BackColor = System.Drawing.Color.DarkRed
+                WeightLip(W).BackColor = System.Drawing.Color.DarkRed
             Else
                 WeightRight(W).BackColor = System.Drawing.Color.Gray
                 WeightLeft(W).BackColor = System.Drawing.Color.Gray
-                lblLip(W).BackColor = System.Drawing.Color.Gray
+                WeightLip(W).BackColor = System.Drawing.Color.Gray
             End If
         Next W
 

@@ -5,11 +5,6 @@ Partial Public Class PressureForm
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Every control field here is declared WithEvents, so assigning a different control to one of
-    ''' these fields moves any Handles-clause handlers from the old control to the new one.
-    ''' Assigning Nothing detaches them.
-    ''' </summary>
     Friend WithEvents pnlPiston As System.Windows.Forms.Panel
     Friend WithEvents cboModelRange As System.Windows.Forms.ComboBox
     Friend WithEvents pnlEnvironment As System.Windows.Forms.Panel
@@ -75,60 +70,27 @@ Partial Public Class PressureForm
     Friend WithEvents PnuematicToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HydraulicToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-    ''' <summary>
-    ''' This is a Microsoft.VisualBasic.Collection, whose Item indexes start at 1, not 0. It stays
-    ''' Nothing until some code assigns it, so reading Count or Item before then throws
-    ''' NullReferenceException.
-    ''' </summary>
     Public DWTlist As Collection
-    ''' <summary>
-    ''' These six Doubles start at 0.0, not NaN. A read before they are set gives a
-    ''' plausible-looking zero instead of an error, so callers cannot tell "unset" from a real zero.
-    ''' </summary>
     Public startGrav As Double
     Public startTemp As Double
     Public startHead As Double
     Public startGravU As Double
     Public startTempU As Double
     Public startHeadU As Double
-    ''' <summary>
-    ''' Nothing until assigned, so querying it before a document is loaded throws
-    ''' NullReferenceException.
-    ''' </summary>
     Public standardData As XDocument
 #Region "Control Arrays"
-    ''' <summary>
-    ''' These arrays are Nothing until sized with ReDim or assigned, and indexing them earlier
-    ''' throws NullReferenceException. In VB, ReDim a(n) creates n + 1 elements, indexed 0 through
-    ''' n. For example, ReDim WeightLeft(4) gives five slots.
-    ''' </summary>
     Private WeightLeft() As WeightBox
     Private WeightRight() As WeightBox
-    ''' <summary>
-    ''' lblLip holds WeightBox items, not Label, even though its name starts with lbl.
-    ''' </summary>
-    Private lblLip() As WeightBox
+    Private WeightLip() As WeightBox
     Private LongNomP() As Label
     Private LongID() As Label
-    ''' <summary>
-    ''' These single labels are Nothing until created. Setting their properties before that throws
-    ''' NullReferenceException.
-    ''' </summary>
     Private lblNomUnits As Label
     Private lbl As Label
     Private lblPistSN As Label
     Private lblID As Label
-    ''' <summary>
-    ''' Long in VB is 64-bit and holds values up to 9,223,372,036,854,775,807. Converting a value
-    ''' above 2,147,483,647 to Integer throws OverflowException.
-    ''' </summary>
     Private LeftHandles() As Long
     Private RightHandles() As Long
     Private lblTrimHandle As Long
-    ''' <summary>
-    ''' Starts at 0, which is also the first valid index, so an unset value cannot be told apart
-    ''' from index 0.
-    ''' </summary>
     Private lblNomUnitsIndex As Integer
 #End Region
 

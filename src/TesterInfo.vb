@@ -172,7 +172,7 @@ Public Class TesterInfo
         ' Matches pressurebalance elements whose certNo descendant equals the tester's
         ' certificate, then their ranges named after the piston. If nothing matches, the file is
         ' saved unchanged.
-        Dim studys = From d In aplfile...<pressurebalance> _
+        Dim ranges = From d In aplfile...<pressurebalance> _
                      Where d...<certNo>.Value = currentDWT.CertNo _
                      From r In d...<range> _
                      Where r.@name = currentPist.ModelRange _
@@ -181,7 +181,7 @@ Public Class TesterInfo
         ' already has a parent.
         Dim drift As New XElement("drift")
         drift.Value = driftUpDown.Value
-        For Each st In studys
+        For Each st In ranges
             If st.@name = currentPist.ModelRange Then
                 If st.Elements("drift").Count = 0 Then
                     st.Add(drift)

@@ -113,11 +113,11 @@ Public Class frmUserUnit
         e.Cancel = True
     End Sub
 
-    Private Sub Delete(ByVal e As System.Windows.Forms.DataGridViewRow)
+    Private Sub Delete(ByVal row As System.Windows.Forms.DataGridViewRow)
 
 
-        PressureForm.cboUnits.Items.Remove(CStr(e.Cells("Unit Name").Value) & " (custom)")
-        PressureForm.Units.Remove(CStr(e.Cells("Unit Name").Value) & " (custom)")
+        PressureForm.cboUnits.Items.Remove(CStr(row.Cells("Unit Name").Value) & " (custom)")
+        PressureForm.Units.Remove(CStr(row.Cells("Unit Name").Value) & " (custom)")
         ' Removing the selected unit leaves the combo with no selection; fall back to the first
         ' item.
         If PressureForm.cboUnits.SelectedIndex < 0 Then PressureForm.cboUnits.SelectedIndex = 0
@@ -131,7 +131,7 @@ Public Class frmUserUnit
 
             For Each aXmlNode As Xml.XmlElement In xDoc.DocumentElement.Item("units").ChildNodes
                 ' Matches on the bare name; if several match, only the last one is removed.
-                If aXmlNode.Item("Unit").InnerText = CStr(e.Cells("Unit Name").Value) Then aNode = aXmlNode
+                If aXmlNode.Item("Unit").InnerText = CStr(row.Cells("Unit Name").Value) Then aNode = aXmlNode
             Next
             If aNode IsNot Nothing Then xDoc.DocumentElement.Item("units").RemoveChild(aNode)
             xDoc.Save(filePath)
