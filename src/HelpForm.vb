@@ -5,8 +5,7 @@ Public Class HelpForm
     Private navCount As Integer
 
     Public Sub ShowHelp(ByVal FileName As String)
-        Dim myString As String = My.Resources.ResourceManager.GetString(FileName)
-        helpHTML.DocumentText = myString
+        helpHTML.DocumentText = My.Resources.ResourceManager.GetString(FileName)
     End Sub
 
     Private Sub HelpForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

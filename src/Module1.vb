@@ -122,7 +122,6 @@ Module Module1
         End Function
 
         Public Function getFirstSpec() As UncEnvPoint
-            getFirstSpec = Nothing
             If specList.Count = 0 Then
                 Return Nothing
             Else
@@ -612,9 +611,9 @@ Module Module1
                 ThisPoint.Piston.FluidDensity = Density(PressureForm.cboFluid.Text, (ThisPoint.Target * ThisPoint.UnitFactor))
 
                 If ThisPoint.Piston.FluidDensity > 10 Then
-                    HeadCorrection = Val(ThisPoint.Head) * ThisPoint.Gravity * (Val(ThisPoint.Piston.FluidDensity) - 1.2) / 1000000
+                    HeadCorrection = ThisPoint.Head * ThisPoint.Gravity * (ThisPoint.Piston.FluidDensity - 1.2) / 1000000
                 Else
-                    HeadCorrection = Val(ThisPoint.Target) * ThisPoint.UnitFactor * ThisPoint.Head * 0.0000001118
+                    HeadCorrection = ThisPoint.Target * ThisPoint.UnitFactor * ThisPoint.Head * 0.0000001118
                 End If
 
                 temp = (ThisPoint.Target + ThisPoint.Tolerance) * ThisPoint.UnitFactor - HeadCorrection
@@ -656,7 +655,6 @@ Module Module1
                 Dim dnmb(22) As Double
                 dnmb(0) = 200 : dnmb(1) = 200 : dnmb(2) = 100 : dnmb(3) = 50 : dnmb(4) = 20 : dnmb(5) = 20 : dnmb(6) = 10 : dnmb(7) = 5 : dnmb(8) = 2 : dnmb(9) = 2 : dnmb(10) = 1 : dnmb(11) = 0.5 : dnmb(12) = 0.2 : dnmb(13) = 0.2 : dnmb(14) = 0.1 : dnmb(15) = 0.05 : dnmb(16) = 0.02 : dnmb(17) = 0.02 : dnmb(18) = 0.01
                 dnmb(19) = 0.005 : dnmb(20) = 0.002 : dnmb(21) = 0.002 : dnmb(22) = 0.001
-                Dim dnmbArray() As Double = dnmb
 
                 Dim sumtrr As Double
                 If Not NomTolInPa Then
@@ -670,16 +668,16 @@ Module Module1
 
                     End If
                     For x = widx To Y - 1
-                        Wtarr = Wtarr + dnmbArray(x)
-                        sumtrr = sumtrr + dnmbArray(x)
+                        Wtarr = Wtarr + dnmb(x)
+                        sumtrr = sumtrr + dnmb(x)
                         If Wtarr >= MinWt And Wtarr <= MaxWt Then
                             NomTolInPa = True
                             Exit For
 
                         Else
                             If Wtarr > MaxWt Then
-                                Wtarr = Wtarr - dnmbArray(x)
-                                sumtrr = sumtrr - dnmbArray(x)
+                                Wtarr = Wtarr - dnmb(x)
+                                sumtrr = sumtrr - dnmb(x)
                             End If
                         End If
                     Next
@@ -847,8 +845,7 @@ Module Module1
 
     Function VersionNumber() As String
         Dim assemblyVersion As System.Version = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version()
-        Dim verString As String = assemblyVersion.Major.ToString + "." + assemblyVersion.Minor.ToString + "." + assemblyVersion.Build.ToString + "." + assemblyVersion.Revision.ToString
-        Return verString
+        Return assemblyVersion.Major.ToString + "." + assemblyVersion.Minor.ToString + "." + assemblyVersion.Build.ToString + "." + assemblyVersion.Revision.ToString
     End Function
     Public Function Density(ByVal FluidName As String, ByVal PressurekPa As Double) As Double
         'density is in kg/m^3 and pressure kpa so factor out 1000!
@@ -911,7 +908,7 @@ Module Module1
         EncrString = String.Empty
 
         For Each someByte As Byte In EncrByte
-            EncrString = EncrString & Hex(someByte).ToString()
+            EncrString = EncrString & Hex(someByte)
         Next
 
         cs.Close()
@@ -942,7 +939,7 @@ Module Module1
         EncrString = String.Empty
 
         For Each someByte As Byte In EncrByte
-            EncrString = EncrString & Hex(someByte).ToString()
+            EncrString = EncrString & Hex(someByte)
         Next
 
         If EncrString = hashString Then

@@ -135,7 +135,7 @@ hideObsolete = item.Element(XName.Get("hideObs", "")).Value
             Catch
                 TP.Temperature = 20!
                 TP.TempUnc = 1
-                TP.Gravity = 9.80665
+                TP.Gravity = standardGrav
                 TP.GravityUnc = 0.001
                 TP.HeadUnc = 10
                 TP.Head = 0
@@ -144,7 +144,7 @@ hideObsolete = item.Element(XName.Get("hideObs", "")).Value
         Else
             TP.Temperature = 20!
             TP.TempUnc = 1
-            TP.Gravity = 9.80665
+            TP.Gravity = standardGrav
             TP.GravityUnc = 0.001
             TP.HeadUnc = 10
             TP.Head = 0
@@ -268,18 +268,14 @@ hideObsolete = item.Element(XName.Get("hideObs", "")).Value
 
     'Function to return selected Piston
     Friend Function getSelectedPiston() As MivoLin.Module1.Piston
-        Dim myPiston As Piston = Nothing
-
-        If DWTlist Is Nothing Then Return myPiston
+        If DWTlist Is Nothing Then Return Nothing
         Return DirectCast(cboModelRange.SelectedItem, Piston)
 
     End Function
 
     'Function to return selected weight set
     Friend Function getSelectedWeightSet() As MivoLin.Module1.WeightSet
-        Dim myWeightset As WeightSet = Nothing
-
-        If DWTlist Is Nothing Then Return myWeightset
+        If DWTlist Is Nothing Then Return Nothing
         Return DirectCast(cboWeightSet.SelectedItem, WeightSet)
 
     End Function

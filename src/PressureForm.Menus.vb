@@ -129,7 +129,7 @@ Partial Public Class PressureForm
                 If AddPoint.Enabled = True Then
                     Dim setDataObject As New DataObject()
                     Dim objRow As DataRow
-                    Dim dtsource As DataTable = New DataTable
+                    Dim dtsource As DataTable
 
                     ' Copy then Clear keeps the column schema of testPoints without its rows, so
                     ' the clipboard row has exactly the table's columns in the table's order.
@@ -228,7 +228,7 @@ Partial Public Class PressureForm
     Private Sub multiKeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles maxP.KeyPress, minP.KeyPress, incrP.KeyPress
         ' Enter is marked handled so the text box does not process the character. Numeric text is
         ' then normalised through CDbl, so "1.50" becomes "1.5", and selected for retyping.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
             Dim senderEntry As TextBox = DirectCast(sender, TextBox)
             If IsNumeric(senderEntry.Text) Then 'if it is a number

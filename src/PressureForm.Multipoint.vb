@@ -167,7 +167,7 @@ Partial Public Class PressureForm
 
         Dim tol As String 'stores the tolerance from the textbox on the TP form
 
-        Dim tempTestPoints As New DataTable
+        Dim tempTestPoints As DataTable
 
 
         'Check if there are inputs on the two left hand panels.
@@ -187,7 +187,7 @@ Partial Public Class PressureForm
                 ' Blank rows and the placeholder text never reach the batch.
                 If CStr(row.Cells(0).Value) = "" Or CStr(row.Cells(0).Value) = "Enter a new value" Then
                 Else
-                    Dim testpoint As New Module1.TestPoint
+                    Dim testpoint As Module1.TestPoint
 
                     ' Set the tolerance:
                     Select Case TargetContrlPnl.SelectedTab.Name
@@ -213,7 +213,6 @@ Partial Public Class PressureForm
                     End Select
 
 
-                    ' The TestPoint created above is replaced by this clone.
                     testpoint = TP.Clone
 
                     testpoint.Target = row.Cells(0).Value
@@ -483,8 +482,6 @@ Partial Public Class PressureForm
         Dim unitElementName As XName = ns.GetName("units")
         Dim unitItemName As XName = ns.GetName("unitconversion")
         Dim openFileDialog1 As New System.Windows.Forms.OpenFileDialog
-        Dim fileStream As IO.Stream = Nothing
-        Dim success As Boolean = False
 
         openFileDialog1.Filter = "CALVETO data files(*.aplx)|*.aplx|All files (*.*)|*.*"
         openFileDialog1.FilterIndex = 1
@@ -555,8 +552,6 @@ Partial Public Class PressureForm
         Dim unitElementName As XName = ns.GetName("units")
         Dim OnExitName As XName = ns.GetName("savedOnExit")
         Dim saveFileDialog1 As New SaveFileDialog
-        Dim fileStream As IO.Stream = Nothing
-        Dim success As Boolean = False
 
         saveFileDialog1.Filter = "CALVETO data files(*.aplx)|*.aplx|All files (*.*)|*.*"
         saveFileDialog1.FilterIndex = 1
@@ -596,8 +591,6 @@ Partial Public Class PressureForm
         Dim pressuresName As XName = ns.GetName("pressurebalance")
         Dim OnExitName As XName = ns.GetName("savedOnExit")
         Dim saveFileDialog1 As New SaveFileDialog
-        Dim fileStream As IO.Stream = Nothing
-        Dim success As Boolean = False
 
         saveFileDialog1.Filter = "CALVETO data files(*.aplx)|*.aplx|All files (*.*)|*.*"
         saveFileDialog1.FilterIndex = 1

@@ -74,7 +74,7 @@ Partial Public Class PressureForm
 
     Public Function getAllUnitConversions() As Dictionary(Of String, Double)
         Dim calvetoNamespace As XNamespace = XNamespace.Get("")
-        Dim ystemUnitsName As XName = calvetoNamespace.GetName("units")
+        Dim systemUnitsName As XName = calvetoNamespace.GetName("units")
         Dim unitName As XName = calvetoNamespace.GetName("unitconversion")
         Dim unit_Aliases As XName = calvetoNamespace.GetName("Unit")
         Dim factor As XName = calvetoNamespace.GetName("Factor")
@@ -83,10 +83,10 @@ Partial Public Class PressureForm
         ' first load system defaults
         Try
             ' Only the last units element in the standard data is used.
-            Dim systemUnits As XElement = standardData.Descendants(ystemUnitsName).Last
+            Dim systemUnits As XElement = standardData.Descendants(systemUnitsName).Last
             Dim systemUnitConversions = From el In systemUnits.Descendants(unitName)
-                                        Select (New With {.unit = CStr(el.Element(unit_Aliases).Value),
-                                                          .factor = CStr(el.Element(factor).Value)})
+                                        Select (New With {.unit = el.Element(unit_Aliases).Value,
+                                                          .factor = el.Element(factor).Value})
 
             For Each unitConversion In systemUnitConversions
                 unitConversions.Add(unitConversion.unit, CDbl(unitConversion.factor))
@@ -95,9 +95,9 @@ Partial Public Class PressureForm
             ' now we can load user defined units stored in aplx.xml.
             ' this will bomb out if elem has not sub-elements
             systemUnits = XElement.Load(calvetoFilePath)
-            Dim userUnitConversions = From el In systemUnits.Elements(ystemUnitsName).Elements(unitName)
-                                        Select (New With {.unit = CStr(el.Element(unit_Aliases).Value) & " (custom)",
-                                                          .factor = CStr(el.Element(factor).Value)})
+            Dim userUnitConversions = From el In systemUnits.Elements(systemUnitsName).Elements(unitName)
+                                        Select (New With {.unit = el.Element(unit_Aliases).Value & " (custom)",
+                                                          .factor = el.Element(factor).Value})
 
             For Each userUnit In userUnitConversions
                 ' User units are keyed "name (custom)" as frmUserUnit adds them. Dictionary.Add
@@ -332,7 +332,7 @@ Partial Public Class PressureForm
 
             'Right hand column
             Dim res As Boolean = False
-            Dim nomPStr As String = CDbl(TP.WeightSet.Weights(W).NomP * TP.Piston.NomPFactor).ToString
+            Dim nomPStr As String = (TP.WeightSet.Weights(W).NomP * TP.Piston.NomPFactor).ToString
             Dim nomPWidth As Single = Len(nomPStr)
             If InStr(nomPStr, ".") Then nomPWidth -= 1
             ' Same width rule as the ID; a nominal pressure that does not fit is drawn in a label
@@ -361,7 +361,7 @@ Partial Public Class PressureForm
             WeightsPanel.Controls.Add(WeightLip(W))
 
             With LongNomP(W)
-                If res Then .Text = CStr(nomPStr)
+                If res Then .Text = nomPStr
                 .AutoSize = True
                 .Font = sizeFont
                 .BackColor = Color.Transparent
@@ -512,7 +512,6 @@ Partial Public Class PressureForm
         'if instack = true
         'then weight is loaded
         Dim z As Integer
-        Dim Pistoninfo As String = ""
         Dim W As Integer
 
         For W = 0 To UBound(TP.WeightSet.Weights)

@@ -40,10 +40,10 @@ Public Class TesterInfo
             ' Column keys must match the names added above exactly, including the vbCrLf and the
             ' unit text.
             newRow("Nominal Press. " & vbCrLf & "(" & currentWS.units & ")") = NumStr(w.NomP * currentPist.NomPFactor, 2)
-            newRow("Mass" & vbCrLf & "(g)") = NumStr(Val(w.Mass), 6)
+            newRow("Mass" & vbCrLf & "(g)") = NumStr(w.Mass, 6)
             ' A zero or negative uncertainty leaves the cell DBNull, so it shows blank.
             If w.MassUnc > 0.0 Then
-                newRow("Mass Uncertainty" & vbCrLf & "(g)") = NumStr(Val(w.MassUnc), 2)
+                newRow("Mass Uncertainty" & vbCrLf & "(g)") = NumStr(w.MassUnc, 2)
             End If
             wstable.Rows.Add(newRow)
         Next
