@@ -871,12 +871,12 @@ Module Module1
 
     Public Function PistonsGood(ByVal PistonXMLtoHash As XElement) As Boolean
         Dim PistonHash, TempStrHash As String
-        Dim temp As XNamespace = XNamespace.Get("")
+        Dim ns As XNamespace = XNamespace.Get("")
         With PistonXMLtoHash
-            TempStrHash = .Descendants(temp.GetName("me")).Value & .Descendants(temp.GetName("A0")).Value & .Descendants(temp.GetName("dist")).Value
+            TempStrHash = .Descendants(ns.GetName("me")).Value & .Descendants(ns.GetName("A0")).Value & .Descendants(ns.GetName("dist")).Value
         End With
         PistonHash = MakeDesHash(TempStrHash, "CHANGEME")
-        If PistonHash = PistonXMLtoHash.Descendants(temp.GetName("HashCode")).Value Then
+        If PistonHash = PistonXMLtoHash.Descendants(ns.GetName("HashCode")).Value Then
             PistonsGood = True
         Else
             PistonsGood = False

@@ -19,7 +19,7 @@ Partial Public Class PressureForm
                 .ForeColor = Color.White
                 .AutoSize = False
                 .TextAlign = ContentAlignment.MiddleCenter
-                .Font = New Font("Microsoft san serif", 8)
+                .Font = New Font("Microsoft Sans Serif", 8)
             End With
         End Sub
     End Class

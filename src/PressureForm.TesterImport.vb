@@ -345,15 +345,15 @@ Partial Public Class PressureForm
         If (LCase(cboFluid.SelectedItem.ToString) <> LCase(getSelectedDWT.Fluid)) AndAlso (LCase(getSelectedDWT.Fluid) <> "nitrogen" And LCase(cboFluid.SelectedItem.ToString) <> "nitrogen") Then
             msgResult = MsgBox("The test fluid for this tester has been changed. Do you want to save the current fluid as the default fluid for this tester?", MsgBoxStyle.YesNo)
             If msgResult = MsgBoxResult.Yes Then
-                Dim dwtest As XDocument = XDocument.Load(calvetoFilePath)
-                Dim dwtList = From dwt2 In dwtest.Descendants(pb)
+                Dim calvetoDoc As XDocument = XDocument.Load(calvetoFilePath)
+                Dim dwtList = From dwt2 In calvetoDoc.Descendants(pb)
                               Where dwt2.Elements(certNoName).Value = getSelectedDWT.CertNo
                               Select dwt2
 
                 For Each dwt3 As XElement In dwtList
                     dwt3.Descendants(fluid).Value = cboFluid.SelectedItem.ToString
                 Next
-                dwtest.Save(calvetoFilePath)
+                calvetoDoc.Save(calvetoFilePath)
                 updatePistonList()
             End If
         End If

@@ -88,20 +88,20 @@ Partial Public Class PressureForm
 
                 'stage 1 get all the nodes for certs
                 For Each Coll In pistonList
-                    Dim temp As New DWT
-                    temp.CertNo = Coll.Elements(xNameCertNo).Value
+                    Dim tempDWT As New DWT
+                    tempDWT.CertNo = Coll.Elements(xNameCertNo).Value
                     Try
-                        temp.CertDate = CDate(Coll.Elements(xNameCertDate).Value)
+                        tempDWT.CertDate = CDate(Coll.Elements(xNameCertDate).Value)
                     Catch
                         ' Day and month are both 01, so this fallback date reads the same under
                         ' day-first and month-first cultures.
-                        temp.CertDate = CDate("01/01/1900")
+                        tempDWT.CertDate = CDate("01/01/1900")
                     End Try
 
-                    temp.SerialNumber = Coll.Elements(xNameSN).Value
-                    temp.Manufacturer = Coll.Elements(xNameManufacturer).Value
-                    temp.Model = Coll.Elements(xNameModel).Value
-                    temp.Fluid = Coll.Elements(xNameFluid).Value
+                    tempDWT.SerialNumber = Coll.Elements(xNameSN).Value
+                    tempDWT.Manufacturer = Coll.Elements(xNameManufacturer).Value
+                    tempDWT.Model = Coll.Elements(xNameModel).Value
+                    tempDWT.Fluid = Coll.Elements(xNameFluid).Value
 
                     'get list of pistons that have range value 
                     Dim pistonRangeList = From t In Coll.Elements(xNamePiston).Elements(xNameRange)
@@ -129,7 +129,7 @@ Partial Public Class PressureForm
                         tempPiston.Mtarr = CDbl(pistonRangeColl.Elements(xNameMtarr).Value)
                         tempPiston.MtarrUnc = CDbl(pistonRangeColl.Elements(xNameMtarrU).Value)
 
-                        tempPiston.Parent = temp
+                        tempPiston.Parent = tempDWT
 
                         ' A missing or unreadable canDoVacuum value leaves vacuum off instead of
                         ' failing the load.
@@ -155,7 +155,7 @@ Partial Public Class PressureForm
                             ' The ModelRange is the Collection key, so a second range with the
                             ' same name in one tester throws, and the outer Catch abandons the
                             ' whole load.
-                            temp.Pistons.Add(tempPiston, tempPiston.ModelRange)
+                            tempDWT.Pistons.Add(tempPiston, tempPiston.ModelRange)
                         Else
                             MsgBox("The program has detected a file corruption problem.  Please contact your supplier to have the problem corrected.")
                         End If
@@ -213,12 +213,12 @@ Partial Public Class PressureForm
 
                         ' SetName is the key, so two weight sets with the same name in one tester
                         ' throw and end the load through the outer Catch.
-                        temp.WeightSets.Add(tempWeightSet, tempWeightSet.SetName)
+                        tempDWT.WeightSets.Add(tempWeightSet, tempWeightSet.SetName)
 
                     Next
                     ' A tester with no accepted pistons is dropped along with its weight sets.
-                    If temp.Pistons.Count > 0 Then
-                        DWTlist.Add(temp)
+                    If tempDWT.Pistons.Count > 0 Then
+                        DWTlist.Add(tempDWT)
                     End If
 
                 Next
@@ -401,12 +401,12 @@ Partial Public Class PressureForm
 
     Public Sub updatePistonList()
         'loads a list of digital weight testers.
-        Dim temp As Integer = 0
+        Dim pistonIndex As Integer = 0
         If cboModelRange.SelectedItem IsNot Nothing Then
             ' Only the index is kept, so after a reload or a change to hideObs the same position
             ' is selected, which may be a different piston.
-            temp = cboModelRange.SelectedIndex  'record the piston selection, so if new weigh sets added or removed, it can be set to the previous selection or the first one in the list
-            If temp < 0 Then temp = 0
+            pistonIndex = cboModelRange.SelectedIndex  'record the piston selection, so if new weigh sets added or removed, it can be set to the previous selection or the first one in the list
+            If pistonIndex < 0 Then pistonIndex = 0
         End If
         ' If loading fails, DWTlist keeps the testers read before the error, and the list is built
         ' from those.
@@ -432,7 +432,7 @@ Partial Public Class PressureForm
             Try
                 ' Items were just cleared, so this assignment always raises pistonChanged. An
                 ' index past the end of the shorter list throws and falls back to the first item.
-                cboModelRange.SelectedIndex = temp
+                cboModelRange.SelectedIndex = pistonIndex
             Catch ex As Exception
                 cboModelRange.SelectedIndex = 0
             End Try

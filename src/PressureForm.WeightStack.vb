@@ -187,7 +187,7 @@ Partial Public Class PressureForm
         ReDim WeightLeft(nUbnd)
         ReDim WeightRight(nUbnd)
 
-        Dim sizeFont As New Font("Microsoft san serif", 7)
+        Dim sizeFont As New Font("Microsoft Sans Serif", 7)
         'check how many weights - if lots we need to pack the weights on the stack more tightly
         Dim margin As Integer = 2
         ' nUbnd is the upper bound, so this packs the stack more tightly from 28 weights on.
@@ -428,7 +428,7 @@ Partial Public Class PressureForm
             'Test for large stacks - put trim off to the right
             If Bottom < 35 Then .Location = New Point(100, 34)
 
-            .Font = New Font("Microsoft san serif", 8)
+            .Font = New Font("Microsoft Sans Serif", 8)
             .Visible = True
             WeightsPanel.Controls.Add(lblLine)
             ' UpdateStackGraphic finds this label by its handle to show the trim mass value.

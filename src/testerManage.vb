@@ -8,19 +8,12 @@ Public Class testerManage
     Private Sub PopulateGrid()
 
         Dim xmlns As XNamespace = ""
-        Dim calveto_xName As XName = xmlns + "pressurebalance"
-        Dim certNo_xName As XName = xmlns + "certNo"
-        Dim certDate_xName As XName = xmlns + "certDate"
-        Dim make_xName As XName = xmlns + "manufacturer"
-        Dim model_xName As XName = xmlns + "model"
-        Dim sn_xName As XName = xmlns + "sn"
-        Dim range_xName As XName = xmlns + "range"
-        Dim name_xName As XName = xmlns + "name"
+        Dim pressurebalance_xName As XName = xmlns + "pressurebalance"
 
         Dim xmlDoc As XDocument
         xmlDoc = XDocument.Load(PressureForm.calvetoFilePath)
 
-        Dim all = From balance In xmlDoc.Descendants(calveto_xName)
+        Dim all = From balance In xmlDoc.Descendants(pressurebalance_xName)
 
         Dim gridTable As New DataTable
         With gridTable
@@ -70,14 +63,13 @@ Public Class testerManage
     Private Sub deleteBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deleteBtn.Click, existingGrid.UserDeletingRow
 
         Dim xmlns As XNamespace = ""
-        Dim calveto_xName As XName = xmlns + "pressurebalance"
-        Dim certNo_xName As XName = xmlns + "certNo"
+        Dim pressurebalance_xName As XName = xmlns + "pressurebalance"
 
         Dim xmlDoc As XDocument
         xmlDoc = XDocument.Load(PressureForm.calvetoFilePath)
 
         ' Requires a selected row; the Remove button is enabled only while one exists.
-        Dim toDelete = From balance In xmlDoc.Descendants(calveto_xName) _
+        Dim toDelete = From balance In xmlDoc.Descendants(pressurebalance_xName) _
         Where balance.<certNo>.Value = CStr(existingGrid.SelectedRows(0).Cells("Certificate").Value)
 
         ' toDelete is a deferred query, so each Count() and toDelete(0) re-reads the document; a
