@@ -51,7 +51,7 @@ Public Class TBoptions
 
     Private Sub TBoptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim row As DataRow
-        Dim columns As DataColumn
+        Dim column As DataColumn
 
         Dim xn As XNamespace = ""
         Dim Root As XName = xn.GetName("TBoptions")
@@ -68,14 +68,14 @@ Public Class TBoptions
 
         Dim xmlDoc As XDocument = XDocument.Load(PressureForm.calvetoFilePath)
         ' An empty TBoptions element is skipped, so the defaults below are used instead.
-        Dim test = (From elem In xmlDoc.Descendants(Root) Where elem.HasElements).Select _
+        Dim columnLists = (From elem In xmlDoc.Descendants(Root) Where elem.HasElements).Select _
         (Function(parent)
              Return parent.Descendants(node)
          End Function)
 
-        If test.Count > 0 Then
+        If columnLists.Count > 0 Then
             ' Only the first TBoptions element that has children is read.
-            For Each rowNode In test(0)
+            For Each rowNode In columnLists(0)
 
                 row = dt.NewRow
                 row.Item(0) = rowNode.Elements(n).Value
@@ -90,9 +90,9 @@ Public Class TBoptions
                 dt.Rows.Add(row)
             Next
         Else
-            For Each columns In PressureForm.testPoints.Columns
+            For Each column In PressureForm.testPoints.Columns
                 row = dt.NewRow
-                row.Item(0) = columns.ColumnName
+                row.Item(0) = column.ColumnName
                 row.Item(1) = True
                 dt.Rows.Add(row)
             Next

@@ -25,7 +25,7 @@ Public Class TestBuilder
         PressureForm.TBmemoryLbl.Text = testGrid.Rows.Count
     End Sub
 
-    Private Sub CopyTable_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToClipboardToolStripMenuItem.Click
+    Private Sub CopyToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToClipboardToolStripMenuItem.Click
         Try
 
             If IncludeHeadingsWhenCoptingToolStripMenuItem.Checked Then
@@ -45,8 +45,8 @@ Public Class TestBuilder
                 ' The Tick handler restores the menu text after one second.
                 tim1.Interval = 1000
                 CopyToClipboardToolStripMenuItem.Text = "      Copied     "
-                RemoveHandler tim1.Tick, AddressOf Me.hideLbl
-                AddHandler tim1.Tick, AddressOf Me.hideLbl
+                RemoveHandler tim1.Tick, AddressOf Me.RestoreCopyText
+                AddHandler tim1.Tick, AddressOf Me.RestoreCopyText
                 tim1.Start()
             End If
             ' Clearing the selection also disables delete and move through SelectionChanged.
@@ -155,12 +155,12 @@ Public Class TestBuilder
         End If
     End Sub
 
-    Private Sub OptionsBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewOptionsToolStripMenuItem.Click
+    Private Sub ViewOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewOptionsToolStripMenuItem.Click
         'Show the options form
         TBoptions.ShowDialog(Me)
     End Sub
 
-    Private Sub MoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveUpToolStripMenuItem.Click
+    Private Sub MoveUpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveUpToolStripMenuItem.Click
         Try
             ' Grid row indexes are used directly as DataTable row indexes; this only holds because
             ' sorting is disabled in the Load handler. A DataSource that is not a DataTable fails
@@ -184,7 +184,7 @@ Public Class TestBuilder
         End Try
     End Sub
 
-    Private Sub MoveDwn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveDownToolStripMenuItem.Click
+    Private Sub MoveDownToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveDownToolStripMenuItem.Click
         Try
             Dim AutoDt As DataTable = CType(testGrid.DataSource, DataTable)
             Dim ins As Integer = testGrid.SelectedRows.Item(0).Index
@@ -214,7 +214,7 @@ Public Class TestBuilder
         Help.ShowHelp(Me, Application.StartupPath & "\Resources\mivolinhlp.chm", HelpNavigator.TopicId, "150")
     End Sub
 
-    Public Sub hideLbl(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub RestoreCopyText(ByVal sender As Object, ByVal e As System.EventArgs)
         CopyToClipboardToolStripMenuItem.Text = "Copy To Clipboard"
         tim1.Stop()
     End Sub
