@@ -248,7 +248,6 @@ Partial Public Class PressureForm
         Dim idCharWidth As Single
         For W = 0 To nUbnd
             Dim Left As Integer
-            Dim vp1 As Integer = TP.WeightSet.Weights(W).NomP
             Dim vp2 As Double = TP.WeightSet.Weights(W).Mass * 8000 / maxMass
 
             If vp2 < 60 Then
@@ -331,18 +330,18 @@ Partial Public Class PressureForm
             End If
 
             'Right hand column
-            Dim res As Boolean = False
+            Dim nomPTooWide As Boolean = False
             Dim nomPStr As String = (TP.WeightSet.Weights(W).NomP * TP.Piston.NomPFactor).ToString
             Dim nomPWidth As Single = Len(nomPStr)
             If InStr(nomPStr, ".") Then nomPWidth -= 1
             ' Same width rule as the ID; a nominal pressure that does not fit is drawn in a label
             ' to the right of the box.
-            If nomPWidth * 3 > WtBox.Width - 10 Then res = True
+            If nomPWidth * 3 > WtBox.Width - 10 Then nomPTooWide = True
 
             WeightRight(W) = New WeightBox
             LongNomP(W) = New Label
             With WeightRight(W)
-                If Not res Then .Text = nomPStr
+                If Not nomPTooWide Then .Text = nomPStr
                 .Size = WtBox
                 .BackColor = WeightColor
                 .Location = New Point(MaxWidth, Bottom)
@@ -361,7 +360,7 @@ Partial Public Class PressureForm
             WeightsPanel.Controls.Add(WeightLip(W))
 
             With LongNomP(W)
-                If res Then .Text = nomPStr
+                If nomPTooWide Then .Text = nomPStr
                 .AutoSize = True
                 .Font = sizeFont
                 .BackColor = Color.Transparent
@@ -369,7 +368,7 @@ Partial Public Class PressureForm
                 .Location = New Point(MaxWidth + WtBox.Width + 4, Bottom)
             End With
 
-            If res Then
+            If nomPTooWide Then
                 WeightsPanel.Controls.Add(LongNomP(W))
             End If
 
