@@ -19,7 +19,7 @@ Public Class HelpForm
         If navCount > 0 Then
             e.Cancel = True
             Dim newSite As String = e.Url.ToString()
-            Shell("explorer.exe " + newSite + "", AppWinStyle.Hide)
+            Shell("explorer.exe " + newSite, AppWinStyle.Hide)
         End If
     End Sub
 

@@ -26,7 +26,7 @@ Partial Public Class PressureForm
 
     ' Change the uncertainty display font to bold as soon as something's happened
     Private Sub lblUnc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblUnc.TextChanged
-        If TP.Uncertainty = 0 Or TP.Uncertainty = 0 Then
+        If TP.Uncertainty = 0 Then
             ' Assigning lblUnc.Text here raises this handler once more. The second pass assigns
             ' the same text, which raises no further event.
             If TP.Target = 0 And TargetContrlPnl.SelectedTab IsNot WeightStackPnl Then
