@@ -406,7 +406,6 @@ Partial Public Class PressureForm
     End Sub
 
     Private Sub ResetTB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetTB.Click
-        testPoints.Clear()
         TestBuilder.Reset()
     End Sub
 
